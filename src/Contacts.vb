@@ -45,14 +45,14 @@ Public Class Contacts
 
         ' The file name is the last name then the first name with no separator, e.g. "Lee" and
         ' "Ann" give "LeeAnn.txt". The same key names the contact's photo in Pictures.
-        Dim newcontctfile As String = "C:\Program Files\Email Double Encrypter\Contacts\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
+        Dim newcontctfile As String = "/Program Files/Email Double Encrypter/Contacts/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
 
 
         ' wnvrsn holds "64" when wndwtest finds "x86" in the startup path. In that case all data
         ' lives under Program Files (x86).
         If wnvrsn.Text = "64".ToString Then
 
-            newcontctfile = "C:\Program Files (x86)\Email Double Encrypter\Contacts\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
+            newcontctfile = "/Program Files (x86)/Email Double Encrypter/Contacts/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
 
 
         End If
@@ -79,10 +79,10 @@ Public Class Contacts
 
         Application.DoEvents()
 
-        Dim srfile As String = "C:\Program Files\Email Double Encrypter\Contacts\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
+        Dim srfile As String = "/Program Files/Email Double Encrypter/Contacts/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
         If wnvrsn.Text = "64".ToString Then
 
-            srfile = "C:\Program Files (x86)\Email Double Encrypter\Contacts\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
+            srfile = "/Program Files (x86)/Email Double Encrypter/Contacts/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
 
 
         End If
@@ -154,25 +154,25 @@ Public Class Contacts
             ' Extensions are tried in the order jpg, gif, png, bmp, and the first file that exists
             ' is shown. The photo must be named last name plus first name, as brwseButton_Click
             ' saves it.
-            If System.IO.File.Exists("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".jpg") = True Then
+            If System.IO.File.Exists("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".jpg") = True Then
                 PictureBox1.Visible = True
-                PictureBox1.Load("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".jpg")
+                PictureBox1.Load("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".jpg")
                 Exit Sub
             End If
 
-            If System.IO.File.Exists("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".gif") = True Then
+            If System.IO.File.Exists("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".gif") = True Then
                 PictureBox1.Visible = True
-                PictureBox1.Load("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".gif")
+                PictureBox1.Load("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".gif")
                 Exit Sub
             End If
-            If System.IO.File.Exists("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".png") = True Then
+            If System.IO.File.Exists("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".png") = True Then
                 PictureBox1.Visible = True
-                PictureBox1.Load("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".png")
+                PictureBox1.Load("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".png")
                 Exit Sub
             End If
-            If System.IO.File.Exists("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".bmp") = True Then
+            If System.IO.File.Exists("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".bmp") = True Then
                 PictureBox1.Visible = True
-                PictureBox1.Load("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".bmp")
+                PictureBox1.Load("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".bmp")
                 Exit Sub
             End If
 
@@ -182,25 +182,25 @@ Public Class Contacts
         If wnvrsn.Text = "64".ToString Then
 
 
-            If System.IO.File.Exists("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".jpg") = True Then
+            If System.IO.File.Exists("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".jpg") = True Then
                 PictureBox1.Visible = True
-                PictureBox1.Load("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".jpg")
+                PictureBox1.Load("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".jpg")
                 Exit Sub
             End If
 
-            If System.IO.File.Exists("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".gif") = True Then
+            If System.IO.File.Exists("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".gif") = True Then
                 PictureBox1.Visible = True
-                PictureBox1.Load("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".gif")
+                PictureBox1.Load("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".gif")
                 Exit Sub
             End If
-            If System.IO.File.Exists("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".png") = True Then
+            If System.IO.File.Exists("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".png") = True Then
                 PictureBox1.Visible = True
-                PictureBox1.Load("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".png")
+                PictureBox1.Load("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".png")
                 Exit Sub
             End If
-            If System.IO.File.Exists("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".bmp") = True Then
+            If System.IO.File.Exists("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".bmp") = True Then
                 PictureBox1.Visible = True
-                PictureBox1.Load("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".bmp")
+                PictureBox1.Load("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".bmp")
                 Exit Sub
             End If
 
@@ -225,10 +225,10 @@ Public Class Contacts
 
 
         getbackcolors()
-        Dim contctfiles As String = "C:\Program Files\Email Double Encrypter\Contacts\".ToString
+        Dim contctfiles As String = "/Program Files/Email Double Encrypter/Contacts/".ToString
 
         If wnvrsn.Text = "64".ToString Then
-            contctfiles = "C:\Program Files (x86)\Email Double Encrypter\Contacts\".ToString
+            contctfiles = "/Program Files (x86)/Email Double Encrypter/Contacts/".ToString
 
         End If
         Dim ary As Array
@@ -388,9 +388,9 @@ Public Class Contacts
         ImageControl1.Title = "Please Select a Picture File"
         ImageControl1.Filter = "Pictures|*.jpg;*.gif;*.png;*.bmp"
         ImageControl1.FileName = ""
-        ImageControl1.InitialDirectory = "C:\Program Files\Email Double Encrypter\Pictures\"
+        ImageControl1.InitialDirectory = "/Program Files/Email Double Encrypter/Pictures/"
         If wnvrsn.Text.ToString = "64".ToString Then
-            ImageControl1.InitialDirectory = "C:\Program Files (x86)\Email Double Encrypter\Pictures\"
+            ImageControl1.InitialDirectory = "/Program Files (x86)/Email Double Encrypter/Pictures/"
 
         End If
 
@@ -406,8 +406,8 @@ Public Class Contacts
                 Dim shpetxt As String = Microsoft.VisualBasic.Right(ImageControl1.FileName, 3)
                 ' If the contact has no photo with that extension yet, the chosen image is saved
                 ' straight under the contact's name and the method ends.
-                If File.Exists("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetxt.ToString) = False Then
-                    PictureBox1.Image.Save("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetxt.ToString)
+                If File.Exists("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetxt.ToString) = False Then
+                    PictureBox1.Image.Save("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetxt.ToString)
                     Exit Sub
                 End If
 
@@ -419,30 +419,30 @@ Public Class Contacts
             ' temporary name with "2" before the extension and loaded from there, the old photo is
             ' deleted, the image is saved under the final name, and the temporary copy is deleted
             ' last.
-            If File.Exists("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString) = True Then
+            If File.Exists("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString) = True Then
                 Dim oleduh As String = ImageControl1.FileName.ToString
-                FileCopy(oleduh, "C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
+                FileCopy(oleduh, "/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
 
                 Dim nupix As String = LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString
                 Dim nupixdup As String = LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString
                 Application.DoEvents()
 
                 PictureBox2.Visible = True
-                PictureBox2.Load("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
+                PictureBox2.Load("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
                 PictureBox1.Image = Nothing
                 Application.DoEvents()
 
-                File.Delete("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
-                PictureBox2.Image.Save("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
-                dlgfileBox.Text = "C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString
+                File.Delete("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
+                PictureBox2.Image.Save("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
+                dlgfileBox.Text = "/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString
                 Application.DoEvents()
                 PictureBox2.Visible = False
                 PictureBox1.Visible = True
                 PictureBox1.Image = Nothing
-                PictureBox2.Load("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
+                PictureBox2.Load("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
                 PictureBox2.Image = Nothing
                 Application.DoEvents()
-                File.Delete("C:\Program Files\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
+                File.Delete("/Program Files/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
             End If
 
             If dlgfileBox.Text = "" Then
@@ -460,8 +460,8 @@ Public Class Contacts
                 Dim imgpth As String = ImageControl1.FileName
                 PictureBox1.Load(imgpth.ToString)
                 Dim shpetxt As String = Microsoft.VisualBasic.Right(ImageControl1.FileName, 3)
-                If File.Exists("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetxt.ToString) = False Then
-                    PictureBox1.Image.Save("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetxt.ToString)
+                If File.Exists("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetxt.ToString) = False Then
+                    PictureBox1.Image.Save("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetxt.ToString)
                     Exit Sub
                 End If
 
@@ -469,30 +469,30 @@ Public Class Contacts
             Dim shpetst As String = Microsoft.VisualBasic.Right(ImageControl1.FileName, 3)
 
 
-            If File.Exists("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString) = True Then
+            If File.Exists("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString) = True Then
                 Dim oleduh As String = ImageControl1.FileName.ToString
-                FileCopy(oleduh, "C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
+                FileCopy(oleduh, "/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
 
                 Dim nupix As String = LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString
                 Dim nupixdup As String = LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString
                 Application.DoEvents()
 
                 PictureBox2.Visible = True
-                PictureBox2.Load("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
+                PictureBox2.Load("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
                 PictureBox1.Image = Nothing
                 Application.DoEvents()
 
-                File.Delete("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
-                PictureBox2.Image.Save("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
-                dlgfileBox.Text = "C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString
+                File.Delete("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
+                PictureBox2.Image.Save("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
+                dlgfileBox.Text = "/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString
                 Application.DoEvents()
                 PictureBox2.Visible = False
                 PictureBox1.Visible = True
                 PictureBox1.Image = Nothing
-                PictureBox2.Load("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
+                PictureBox2.Load("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "." & shpetst.ToString)
                 PictureBox2.Image = Nothing
                 Application.DoEvents()
-                File.Delete("C:\Program Files (x86)\Email Double Encrypter\Pictures\" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
+                File.Delete("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & "2." & shpetst.ToString)
             End If
 
             If dlgfileBox.Text = "" Then
@@ -572,10 +572,10 @@ Public Class Contacts
         If opfildlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
                 Dim newsrce As String
-                newsrce = "C:\Program Files\Email Double Encrypter\Pictures\"
+                newsrce = "/Program Files/Email Double Encrypter/Pictures/"
 
                 If wnvrsn.Text = "64".ToString Then
-                    newsrce = "C:\Program Files (x86)\Email Double Encrypter\Pictures\"
+                    newsrce = "/Program Files (x86)/Email Double Encrypter/Pictures/"
 
                 End If
 
@@ -593,13 +593,13 @@ Public Class Contacts
 
         If wnvrsn.Text = "32".ToString Then
 
-            MsgBox("Photos imported to:" & vbCr & "C:\Program Files\Email Double Encrypter\Pictures\")
+            MsgBox("Photos imported to:" & vbCr & "/Program Files/Email Double Encrypter/Pictures/")
 
         End If
 
         If wnvrsn.Text = "64".ToString Then
 
-            MsgBox("Photos imported to:" & vbCr & "C:\Program Files (x86)\Email Double Encrypter\Pictures\")
+            MsgBox("Photos imported to:" & vbCr & "/Program Files (x86)/Email Double Encrypter/Pictures/")
 
         End If
 

@@ -81,8 +81,8 @@ Public Class Cradentials
             System.Windows.Forms.Application.DoEvents()
         End If
 
-        Dim pth As String = "C:\Program Files\Email Double Encrypter\crdntl.txt"
-        If wnvrsn.Text = "64".ToString Then pth = "C:\Program Files (x86)\Email Double Encrypter\crdntl.txt"
+        Dim pth As String = "/Program Files/Email Double Encrypter/crdntl.txt"
+        If wnvrsn.Text = "64".ToString Then pth = "/Program Files (x86)/Email Double Encrypter/crdntl.txt"
 
         Dim sw As System.IO.StreamWriter
         sw = New System.IO.StreamWriter(pth)

@@ -65,7 +65,9 @@ Partial Public Class Form1
 
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        On Error Resume Next
         System.Diagnostics.Process.Start("https://www.amazon.com/b?_encoding=UTF8&tag=YOUR_AFFILIATE_TAG&linkCode=ur2&linkId=YOUR_LINK_ID&camp=1789&creative=9325&node=172282")
+        On Error GoTo 0
 
         wndwtest()
         stprrmissions()
@@ -83,9 +85,9 @@ Partial Public Class Form1
         getemailpassword()
         getemailserverhost()
         lodcotacts()
-        Dim crdntldirectory As String = "C:\Program Files\Email Double Encrypter\crdntl.txt"
+        Dim crdntldirectory As String = "/Program Files/Email Double Encrypter/crdntl.txt"
         If wnvrsn.Text = "64".ToString Then
-            crdntldirectory = "C:\Program Files (x86)\Email Double Encrypter\crdntl.txt"
+            crdntldirectory = "/Program Files (x86)/Email Double Encrypter/crdntl.txt"
         End If
 
         If Not File.Exists(crdntldirectory) Then
@@ -95,12 +97,12 @@ Partial Public Class Form1
 
 
         If wnvrsn.Text = "32".ToString Then
-            If File.Exists("C:\Program Files\Email Double Encrypter\File.log") Then
+            If File.Exists("/Program Files/Email Double Encrypter/File.log") Then
                 lodhistory()
             End If
         End If
         If wnvrsn.Text = "64".ToString Then
-            If File.Exists("C:\Program Files (x86)\Email Double Encrypter\File.log") Then
+            If File.Exists("/Program Files (x86)/Email Double Encrypter/File.log") Then
                 lodhistory()
             End If
         End If
@@ -108,8 +110,9 @@ Partial Public Class Form1
     End Sub
 
     Sub stprrmissions()
-        Dim installationpath As String = "C:\Program Files\Email Double Encrypter"
-        If wnvrsn.Text.ToString = "64".ToString Then installationpath = "C:\Program Files (x86)\Email Double Encrypter"
+        On Error Resume Next
+        Dim installationpath As String = "/Program Files/Email Double Encrypter"
+        If wnvrsn.Text.ToString = "64".ToString Then installationpath = "/Program Files (x86)/Email Double Encrypter"
         Dim DI As DirectoryInfo = New DirectoryInfo(installationpath.ToString)
         Dim DS As New DirectorySecurity(installationpath, AccessControlSections.All)
         DS.AddAccessRule(New FileSystemAccessRule("Users", FileSystemRights.FullControl, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
@@ -140,8 +143,8 @@ Partial Public Class Form1
         Dim filenames As System.Array
         Dim sntimearray As System.Array
 
-        Dim Deliveries As String = "C:\Program Files\Email Double Encrypter\Delivery".ToString
-        If wnvrsn.Text = "64".ToString Then Deliveries = "C:\Program Files (x86)\Email Double Encrypter\Delivery".ToString
+        Dim Deliveries As String = "/Program Files/Email Double Encrypter/Delivery".ToString
+        If wnvrsn.Text = "64".ToString Then Deliveries = "/Program Files (x86)/Email Double Encrypter/Delivery".ToString
         'loads the date folders into msgstosenddate listbox
 
         directories = System.IO.Directory.GetDirectories(Deliveries.ToString)
@@ -155,7 +158,7 @@ Partial Public Class Form1
                 Exit Sub
             End If
             daywrk = directori
-            maxday = InStrRev(daywrk, "\")
+            maxday = InStrRev(daywrk, IO.Path.DirectorySeparatorChar)
             dirlen = Len(daywrk)
             dirlen = dirlen - maxday
             daywrk = Microsoft.VisualBasic.Right(daywrk, dirlen)
@@ -166,7 +169,7 @@ Partial Public Class Form1
                 For Each filename In filenames
                     If filename.Contains("time.txt") Then
                         msgstosenddatListBox.Items.Add(daywrk)
-                        Dim fil As New StreamReader(dirct + "\time.txt")
+                        Dim fil As New StreamReader(dirct + "/time.txt")
                         Dim wrk As String
                         wrk = fil.ReadLine()
                         Dim ad As Integer = msgstosendtimeListBox.Items.Add(wrk)
@@ -197,8 +200,8 @@ Partial Public Class Form1
     End Sub
 
     Sub lodhistory()
-        Dim workEntry As String = "C:\Program Files\Email Double Encrypter\File.log"
-        If wnvrsn.Text = "64".ToString Then workEntry = "C:\Program Files (x86)\Email Double Encrypter\File.log"
+        Dim workEntry As String = "/Program Files/Email Double Encrypter/File.log"
+        If wnvrsn.Text = "64".ToString Then workEntry = "/Program Files (x86)/Email Double Encrypter/File.log"
         Dim readenc As New StreamReader(workEntry.ToString)
         While Not readenc.EndOfStream
             hstryRichTextBox.Text = hstryRichTextBox.Text + readenc.ReadLine & Chr(13)
@@ -217,7 +220,7 @@ Partial Public Class Form1
         Dim nameline As String
         Dim recipient As String
         If wnvrsn.Text = "32".ToString Then
-            contacts = System.IO.Directory.GetFiles("C:\Program Files\Email Double Encrypter\Contacts\")
+            contacts = System.IO.Directory.GetFiles("/Program Files/Email Double Encrypter/Contacts/")
 
             a = 0
             For Each contact In contacts
@@ -258,7 +261,7 @@ Partial Public Class Form1
         End If
 
         If wnvrsn.Text.ToString = "64".ToString Then
-            contacts = System.IO.Directory.GetFiles("C:\Program Files (x86)\Email Double Encrypter\Contacts\")
+            contacts = System.IO.Directory.GetFiles("/Program Files (x86)/Email Double Encrypter/Contacts/")
 
             a = 0
             For Each contact In contacts

@@ -20,12 +20,12 @@ Partial Public Class Form1
 
 
         If wnvrsn.Text.ToString = "32".ToString Then
-            If IO.File.Exists("C:\Program Files\Email Double Encrypter\ips.txt") Then
-                IO.File.Delete("C:\Program Files\Email Double Encrypter\ips.txt")
+            If IO.File.Exists("/Program Files/Email Double Encrypter/ips.txt") Then
+                IO.File.Delete("/Program Files/Email Double Encrypter/ips.txt")
             End If
-            My.Computer.Network.DownloadFile("http://vendor.example/ips.txt", "C:\Program Files\Email Double Encrypter\ips.txt")
+            My.Computer.Network.DownloadFile("http://vendor.example/ips.txt", "/Program Files/Email Double Encrypter/ips.txt")
             Dim passwordFromFile As StreamReader
-            passwordFromFile = New StreamReader("C:\Program Files\Email Double Encrypter\ips.txt")
+            passwordFromFile = New StreamReader("/Program Files/Email Double Encrypter/ips.txt")
             Do While passwordFromFile.EndOfStream = False
                 Me.ListBox1.Items.Add(passwordFromFile.ReadLine.ToString)
             Loop
@@ -33,12 +33,12 @@ Partial Public Class Form1
         End If
 
         If wnvrsn.Text.ToString = "64".ToString Then
-            If IO.File.Exists("C:\Program Files (x86)\Email Double Encrypter\ips.txt") Then
-                IO.File.Delete("C:\Program Files (x86)\Email Double Encrypter\ips.txt")
+            If IO.File.Exists("/Program Files (x86)/Email Double Encrypter/ips.txt") Then
+                IO.File.Delete("/Program Files (x86)/Email Double Encrypter/ips.txt")
             End If
-            My.Computer.Network.DownloadFile("http://vendor.example/ips.txt", "C:\Program Files (x86)\Email Double Encrypter\ips.txt")
+            My.Computer.Network.DownloadFile("http://vendor.example/ips.txt", "/Program Files (x86)/Email Double Encrypter/ips.txt")
             Dim passwordFromFile As StreamReader
-            passwordFromFile = New StreamReader("C:\Program Files (x86)\Email Double Encrypter\ips.txt")
+            passwordFromFile = New StreamReader("/Program Files (x86)/Email Double Encrypter/ips.txt")
             Do While passwordFromFile.EndOfStream = False
                 Me.ListBox1.Items.Add(passwordFromFile.ReadLine.ToString)
             Loop
@@ -66,9 +66,9 @@ Partial Public Class Form1
     'Retrieve email password
     Sub getemailpassword()
 
-        Dim password As String = "C:\Program Files\Email Double Encrypter\crdntl.txt"
+        Dim password As String = "/Program Files/Email Double Encrypter/crdntl.txt"
         If wnvrsn.Text = "64".ToString Then
-            password = "C:\Program Files (x86)\Email Double Encrypter\crdntl.txt"
+            password = "/Program Files (x86)/Email Double Encrypter/crdntl.txt"
         End If
 
         If IO.File.Exists(password.ToString) Then
@@ -302,20 +302,20 @@ Partial Public Class Form1
         MsgBox("First encryption completed!")
         'Save to text file
         Try
-            Dim file As String = "C:\Program Files\Email Double Encrypter\Files\Safe.txt"
+            Dim file As String = "/Program Files/Email Double Encrypter/Files/Safe.txt"
             If (wnvrsn.Text = "64".ToString) Then
-                file = "C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt"
+                file = "/Program Files (x86)/Email Double Encrypter/Files/Safe.txt"
             End If
             RichTextBox1.SaveFile(file.ToString, RichTextBoxStreamType.PlainText)
         Catch ex As Exception
             If (wnvrsn.Text = "32".ToString) Then
-                MsgBox("Permissions to allow access to:" & Chr(13) & "C:\Program Files\Email Double Encrypter\Files\" & Chr(13) & "has still not been enabled for logged on user.")
+                MsgBox("Permissions to allow access to:" & Chr(13) & "/Program Files/Email Double Encrypter/Files/" & Chr(13) & "has still not been enabled for logged on user.")
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
                 Err.Clear()
                 Exit Sub
             ElseIf (wnvrsn.Text = "64".ToString) Then
-                MsgBox("Permissions to allow access to:" & Chr(13) & "C:\Program Files (x86)\Email Double Encrypter\Files\" & Chr(13) & "has still not been enabled for logged on user.")
+                MsgBox("Permissions to allow access to:" & Chr(13) & "/Program Files (x86)/Email Double Encrypter/Files/" & Chr(13) & "has still not been enabled for logged on user.")
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
                 Err.Clear()
@@ -326,13 +326,13 @@ Partial Public Class Form1
 
         'Second encryption and save to file
         If wnvrsn.Text = "32".ToString Then
-            EncodeFile("C:\Program Files\Email Double Encrypter\Files\Safe.txt", "C:\Program Files\Email Double Encrypter\Files\Safe.txt")
+            EncodeFile("/Program Files/Email Double Encrypter/Files/Safe.txt", "/Program Files/Email Double Encrypter/Files/Safe.txt")
             MsgBox("Second encryption completed!", MsgBoxStyle.Exclamation)
             Application.DoEvents()
         End If
 
         If wnvrsn.Text = "64".ToString Then
-            EncodeFile("C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt", "C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt")
+            EncodeFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", "/Program Files (x86)/Email Double Encrypter/Files/Safe.txt")
             MsgBox("Second encryption completed!", MsgBoxStyle.Exclamation)
             Application.DoEvents()
         End If
@@ -405,23 +405,23 @@ Partial Public Class Form1
         Try
             'Decrypt file and revert back to encrypted text
             If wnvrsn.Text = "32".ToString Then
-                DecodeFile("C:\Program Files\Email Double Encrypter\Files\Safe.txt", "C:\Program Files\Email Double Encrypter\Files\Safe.txt")
+                DecodeFile("/Program Files/Email Double Encrypter/Files/Safe.txt", "/Program Files/Email Double Encrypter/Files/Safe.txt")
                 Application.DoEvents()
 
                 'Display decrypted message in message field
                 RichTextBox1.Text = ""
-                RichTextBox1.LoadFile("C:\Program Files\Email Double Encrypter\Files\Safe.txt", RichTextBoxStreamType.PlainText)
+                RichTextBox1.LoadFile("/Program Files/Email Double Encrypter/Files/Safe.txt", RichTextBoxStreamType.PlainText)
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
             End If
             'Decrypt file and revert back to encrypted text
             If wnvrsn.Text = "64".ToString Then
-                DecodeFile("C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt", "C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt")
+                DecodeFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", "/Program Files (x86)/Email Double Encrypter/Files/Safe.txt")
                 Application.DoEvents()
 
                 'Display decrypted message in message field
                 RichTextBox1.Text = ""
-                RichTextBox1.LoadFile("C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt", RichTextBoxStreamType.PlainText)
+                RichTextBox1.LoadFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", RichTextBoxStreamType.PlainText)
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
             End If
@@ -477,8 +477,8 @@ Partial Public Class Form1
             MsgBox("You must register to access ths feature.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        OpenFileDialog1.InitialDirectory = "C:\Program Files\Email Double Encrypter\Files"
-        If (wnvrsn.Text = "64".ToString) Then OpenFileDialog1.InitialDirectory = "C:\Program Files (x86)\Email Double Encrypter\Files"
+        OpenFileDialog1.InitialDirectory = "/Program Files/Email Double Encrypter/Files"
+        If (wnvrsn.Text = "64".ToString) Then OpenFileDialog1.InitialDirectory = "/Program Files (x86)/Email Double Encrypter/Files"
         OpenFileDialog1.FileName = ""
 
         'Check for at most five attachments allowed.
@@ -573,9 +573,5 @@ Partial Public Class Form1
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim sl As New AboutBox1
         sl.Show()
-    End Sub
-
-    Private Sub ContactToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        MsgBox("Contact us by email at support@vendor.example")
     End Sub
 End Class

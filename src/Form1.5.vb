@@ -10,8 +10,8 @@ Partial Public Class Form1
         Dim OpenFileDialog1 As New OpenFileDialog
 
         OpenFileDialog1.Filter = "Text Files|*.txt"
-        OpenFileDialog1.InitialDirectory = "C:\Program Files\Email Double Encrypter\Files"
-        If wnvrsn.Text.ToString() = "64".ToString Then OpenFileDialog1.InitialDirectory = ("C:\Program Files (x86)\Email Double Encrypter\Files")
+        OpenFileDialog1.InitialDirectory = "/Program Files/Email Double Encrypter/Files"
+        If wnvrsn.Text.ToString() = "64".ToString Then OpenFileDialog1.InitialDirectory = ("/Program Files (x86)/Email Double Encrypter/Files")
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             Dim FileStream = File.OpenText(OpenFileDialog1.FileName.ToString)
@@ -64,6 +64,7 @@ Partial Public Class Form1
             intStyle = MsgBoxStyle.YesNo
             lngReturn = MsgBox(strPrompt, intStyle, strTitle)
             If lngReturn = MsgBoxResult.No Then
+                On Error Resume Next
                 System.Diagnostics.Process.Start(wait).ToString()
             End If
             Return
@@ -88,8 +89,8 @@ Partial Public Class Form1
         On Error GoTo FileNotFound
         Dim filetitle As String = localregval.Text
         Dim url As String = url1.ToString & filetitle.ToString
-        Dim curFile As String = "C:\Program Files\Email Double Encrypter\" & filetitle.ToString
-        If wnvrsn.Text.ToString() = "64".ToString Then curFile = ("C:\Program Files (x86)\Email Double Encrypter\" & filetitle.ToString)
+        Dim curFile As String = "/Program Files/Email Double Encrypter/" & filetitle.ToString
+        If wnvrsn.Text.ToString() = "64".ToString Then curFile = ("/Program Files (x86)/Email Double Encrypter/" & filetitle.ToString)
         Dim req As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create(url)
         Dim response As System.Net.HttpWebResponse = req.GetResponse()
         Dim sChunks As System.IO.Stream = response.GetResponseStream
@@ -131,16 +132,6 @@ FileNotFound:
             MsgBox("File saving and copying not enabled" & vbCr & "and other program features unavailable.")
         End If
     End Sub
-    Private Sub encryptButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If RichTextBox1.Text = "" Then
-
-            MsgBox("No text entered yet.")
-
-            Return
-        End If
-
-        encryptButton.PerformClick()
-    End Sub
     Private Sub decrpMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles decrpMenuItem.Click
         If RichTextBox1.Text = "" Then
             MsgBox("Enter some text first!", MsgBoxStyle.Exclamation)
@@ -152,24 +143,24 @@ FileNotFound:
         End If
 
         If wnvrsn.Text = "32".ToString Then
-            DecodeFile("C:\Program Files\Email Double Encrypter\Files\Safe.txt", "C:\Program Files\Email Double Encrypter\Files\Safe.txt")
+            DecodeFile("/Program Files/Email Double Encrypter/Files/Safe.txt", "/Program Files/Email Double Encrypter/Files/Safe.txt")
 
             Application.DoEvents()
 
             RichTextBox1.Text = ""
-            RichTextBox1.LoadFile("C:\Program Files\Email Double Encrypter\Files\Safe.txt", RichTextBoxStreamType.PlainText)
+            RichTextBox1.LoadFile("/Program Files/Email Double Encrypter/Files/Safe.txt", RichTextBoxStreamType.PlainText)
 
             RichTextBox1.SelectAll()
             RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
         End If
 
         If wnvrsn.Text = "64".ToString Then
-            DecodeFile("C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt", "C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt")
+            DecodeFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", "/Program Files (x86)/Email Double Encrypter/Files/Safe.txt")
 
             Application.DoEvents()
 
             RichTextBox1.Text = ""
-            RichTextBox1.LoadFile("C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt", RichTextBoxStreamType.PlainText)
+            RichTextBox1.LoadFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", RichTextBoxStreamType.PlainText)
 
             RichTextBox1.SelectAll()
             RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
@@ -194,6 +185,7 @@ FileNotFound:
     End Sub
     Private Sub OrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OrderToolStripMenuItem.Click
         Dim strURL As String = "http://www.vendor.example/EmailDoubleEncrypter.html"
+        On Error Resume Next
         Process.Start(strURL)
     End Sub
     Private Sub WingdingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -216,37 +208,37 @@ FileNotFound:
 
         If wnvrsn.Text.ToString() = "32" Then
             Try
-                RichTextBox1.SaveFile("C:\Program Files\Email Double Encrypter\Files\Safe.txt", RichTextBoxStreamType.PlainText)
+                RichTextBox1.SaveFile("/Program Files/Email Double Encrypter/Files/Safe.txt", RichTextBoxStreamType.PlainText)
             Catch ex As Exception
-                MsgBox("Permissions to allow access to:" & vbCr & "C:\Program Files\Email Double Encrypter\Files\" & vbCr & "has still not been enabled for logged on user.")
+                MsgBox("Permissions to allow access to:" & vbCr & "/Program Files/Email Double Encrypter/Files/" & vbCr & "has still not been enabled for logged on user.")
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
                 Exit Sub
             End Try
 
-            EncodeFile("C:\Program Files\Email Double Encrypter\Files\Safe.txt", "C:\Program Files\Email Double Encrypter\Files\Safe.txt")
+            EncodeFile("/Program Files/Email Double Encrypter/Files/Safe.txt", "/Program Files/Email Double Encrypter/Files/Safe.txt")
             MsgBox("Second encryption completed!", MsgBoxStyle.Exclamation)
             Application.DoEvents()
         End If
 
         If wnvrsn.Text.ToString() = "64" Then
             Try
-                RichTextBox1.SaveFile("C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt", RichTextBoxStreamType.PlainText)
+                RichTextBox1.SaveFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", RichTextBoxStreamType.PlainText)
             Catch ex As Exception
-                MsgBox("Permissions to allow access to:" & vbCr & "C:\Program Files (x86)\Email Double Encrypter\Files\" & vbCr & "has still not been enabled for logged on user.")
+                MsgBox("Permissions to allow access to:" & vbCr & "/Program Files (x86)/Email Double Encrypter/Files/" & vbCr & "has still not been enabled for logged on user.")
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
                 Exit Sub
             End Try
-            EncodeFile("C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt", "C:\Program Files (x86)\Email Double Encrypter\Files\Safe.txt")
+            EncodeFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", "/Program Files (x86)/Email Double Encrypter/Files/Safe.txt")
             MsgBox("Second encryption completed!", MsgBoxStyle.Exclamation)
             Application.DoEvents()
         End If
     End Sub
     Private Sub UnzpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnzpToolStripMenuItem.Click
         Dim OpenFileDialog2 As New OpenFileDialog
-        OpenFileDialog2.InitialDirectory = ("C:\Program Files\Email Double Encrypter\Files\")
-        If wnvrsn.Text.ToString = "64" Then OpenFileDialog2.InitialDirectory = ("C:\Program Files (x86)\Email Double Encrypter\Files\")
+        OpenFileDialog2.InitialDirectory = ("/Program Files/Email Double Encrypter/Files/")
+        If wnvrsn.Text.ToString = "64" Then OpenFileDialog2.InitialDirectory = ("/Program Files (x86)/Email Double Encrypter/Files/")
         OpenFileDialog2.Filter = "Zip Files|*.Zip"
         OpenFileDialog2.FileName = ""
         Dim dlgResult As DialogResult = OpenFileDialog2.ShowDialog()
@@ -256,7 +248,7 @@ FileNotFound:
         End If
         If dlgResult = DialogResult.OK Then
             Try
-                Dim myPos As Integer = InStrRev(OpenFileDialog2.FileName, "\")
+                Dim myPos As Integer = InStrRev(OpenFileDialog2.FileName, IO.Path.DirectorySeparatorChar)
                 Dim destDir As String
                 Dim myLen As Integer = Len(OpenFileDialog2.FileName.ToString)
                 destDir = Strings.Left(OpenFileDialog2.FileName, myPos)
@@ -288,9 +280,7 @@ FileNotFound:
             Return
         End If
 
-        Dim voiceO As Type = Type.GetTypeFromCLSID( _
-  New Guid("96749377-3391-11d2-9ee3-00c04f797396"))
-        Dim dynamicVoice As SpVoice = CType(Activator.CreateInstance(voiceO), SpVoice)
+        Dim dynamicVoice As New SpVoice
 
         Dim voiceToken As SpObjectToken
         For Each voiceToken In dynamicVoice.GetVoices()
@@ -315,8 +305,8 @@ comperr:
         End If
 
         Dim savefiledialog2 As New SaveFileDialog
-        Dim myDIR As String = "C:\Program Files\Email Double Encrypter\Files\".ToString
-        If wnvrsn.Text.ToString = "64" Then myDIR = "C:\Program Files (x86)\Email Double Encrypter\Files\".ToString
+        Dim myDIR As String = "/Program Files/Email Double Encrypter/Files/".ToString
+        If wnvrsn.Text.ToString = "64" Then myDIR = "/Program Files (x86)/Email Double Encrypter/Files/".ToString
         savefiledialog2.InitialDirectory = myDIR
         savefiledialog2.FileName = ""
         Dim dlgResult As DialogResult = savefiledialog2.ShowDialog
@@ -328,7 +318,7 @@ comperr:
 
             savfleTextBox.Text = savefiledialog2.FileName
 
-            Dim mypos As Integer = InStrRev(savefiledialog2.FileName, "\")
+            Dim mypos As Integer = InStrRev(savefiledialog2.FileName, IO.Path.DirectorySeparatorChar)
             Dim mylen As Integer = Len(savefiledialog2.FileName.ToString)
             Dim leftside As String
             Dim rightsie As String
@@ -350,8 +340,8 @@ comperr:
     Private Sub UnzlodeMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles UnzlodeMenuItem.Click
 
         Dim OpenFileDialog2 As New OpenFileDialog
-        OpenFileDialog2.InitialDirectory = ("C:\Program Files\Email Double Encrypter\Files\").ToString
-        If wnvrsn.Text.ToString = "64" Then OpenFileDialog2.InitialDirectory = ("C:\Program Files (x86)\Email Double Encrypter\Files\").ToString
+        OpenFileDialog2.InitialDirectory = ("/Program Files/Email Double Encrypter/Files/").ToString
+        If wnvrsn.Text.ToString = "64" Then OpenFileDialog2.InitialDirectory = ("/Program Files (x86)/Email Double Encrypter/Files/").ToString
         OpenFileDialog2.Filter = "Zip Files|*.Zip"
         OpenFileDialog2.FileName = ""
 
@@ -363,7 +353,7 @@ comperr:
 
         If dlgResult = DialogResult.OK Then
             Try
-                Dim myPos As Integer = InStrRev(OpenFileDialog2.FileName, "\")
+                Dim myPos As Integer = InStrRev(OpenFileDialog2.FileName, IO.Path.DirectorySeparatorChar)
                 Dim destDir As String
                 Dim myLen As Integer = Len(OpenFileDialog2.FileName.ToString)
                 destDir = Strings.Left(OpenFileDialog2.FileName, myPos)
@@ -427,14 +417,14 @@ comperr:
         End If
 
         Dim SaveFileDialog2 As New SaveFileDialog
-        SaveFileDialog2.InitialDirectory = "C:\Program Files\Email Double Encrypter\Files"
-        If wnvrsn.Text.ToString = "64" Then SaveFileDialog2.InitialDirectory = "C:\Program Files (x86)\Email Double Encrypter\Files"
+        SaveFileDialog2.InitialDirectory = "/Program Files/Email Double Encrypter/Files"
+        If wnvrsn.Text.ToString = "64" Then SaveFileDialog2.InitialDirectory = "/Program Files (x86)/Email Double Encrypter/Files"
         SaveFileDialog2.Filter = "Encypted files(*.txt)|*.txt"
         If SaveFileDialog2.ShowDialog = DialogResult.OK Then
             RichTextBox1.SaveFile(SaveFileDialog2.FileName.ToString(), RichTextBoxStreamType.PlainText)
             Dim frfile As String = SaveFileDialog2.FileName
             Dim flen As Integer = Len(frfile)
-            Dim fpos As Integer = InStrRev(frfile, "\")
+            Dim fpos As Integer = InStrRev(frfile, IO.Path.DirectorySeparatorChar)
             Dim tdir As String = Strings.Left(frfile, fpos)
             MsgBox("File saved to:" & vbCr & SaveFileDialog2.FileName)
         End If
@@ -450,8 +440,8 @@ comperr:
         End If
         savfleTextBox.Text = ""
         Dim savefiledialog1 As New SaveFileDialog
-        Dim mybrws As String = "C:\Program Files\Email Double Encrypter\Files\"
-        If wnvrsn.Text.ToString = "64" Then mybrws = ("C:\Program Files (x86)\Email Double Encrypter\Files\")
+        Dim mybrws As String = "/Program Files/Email Double Encrypter/Files/"
+        If wnvrsn.Text.ToString = "64" Then mybrws = ("/Program Files (x86)/Email Double Encrypter/Files/")
         savefiledialog1.InitialDirectory = mybrws
         savefiledialog1.FileName = ""
         savefiledialog1.Filter = "Text Files|*.txt"
@@ -462,7 +452,7 @@ comperr:
             RichTextBox1.SaveFile(savefiledialog1.FileName, RichTextBoxStreamType.PlainText)
             Application.DoEvents()
 
-            Dim mypos As Integer = InStrRev(savefiledialog1.FileName, "\")
+            Dim mypos As Integer = InStrRev(savefiledialog1.FileName, IO.Path.DirectorySeparatorChar)
             Dim mylen As Integer = Len(savefiledialog1.FileName.ToString)
             Dim leftside As String
             Dim rightsie As String

@@ -15,7 +15,7 @@ Partial Public Class Form1
         End If
         savfleTextBox.Text = ""
         Dim fDialog As New SaveFileDialog
-        Dim Path As String = "C:\Program Files\Email Double Encrypter\Files\"
+        Dim Path As String = "/Program Files/Email Double Encrypter/Files/"
         fDialog.InitialDirectory = Path
         fDialog.FileName = ""
         fDialog.Filter = "Text Files|*.txt"
@@ -31,7 +31,7 @@ Partial Public Class Form1
                 Dim path4 As Integer
                 Dim i As Integer
                 Dim v As String
-                pathset = InStrRev(fDialog.FileName, "\", , Microsoft.VisualBasic.CompareMethod.Binary)
+                pathset = InStrRev(fDialog.FileName, IO.Path.DirectorySeparatorChar, , Microsoft.VisualBasic.CompareMethod.Binary)
                 i = Len(fDialog.FileName.ToString())
                 path4 = i - pathset
                 r = Microsoft.VisualBasic.Right(fDialog.FileName.ToString(), path4).ToString()
@@ -47,7 +47,7 @@ Partial Public Class Form1
                     i0.AddFile(fDialog.FileName, "")
                     i0.Save(v.ToString & ".zip")
                     Me.hstryRichTextBox.Text = hstryRichTextBox.Text + " File = " + sourcefile.ToString + "  Password = " + savdpasswordTextBox.Text.ToString + " " + Date.Now.ToString + Chr(13)
-                    Dim writer As StreamWriter = New StreamWriter(("C:\Program Files\Email Double Encrypter\File.log"))
+                    Dim writer As StreamWriter = New StreamWriter(("/Program Files/Email Double Encrypter/File.log"))
                     Dim line As String
                     For Each line In hstryRichTextBox.Lines
                         writer.WriteLine(line.ToString)
@@ -64,7 +64,7 @@ Partial Public Class Form1
 
     Private Sub unzpassMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles unzpassMenuItem.Click
         Dim op As New OpenFileDialog
-        op.InitialDirectory = "C:\Program Files\Email Double Encrypter\Files\"
+        op.InitialDirectory = "/Program Files/Email Double Encrypter/Files/"
         op.Filter = "Zip Files|*.Zip"
         op.FileName = ""
         If Dialog1.ShowDialog = DialogResult.Cancel Then
@@ -75,7 +75,7 @@ Partial Public Class Form1
             If op.ShowDialog = DialogResult.OK Then
                 Try
                     Dim pathset As Integer
-                    pathset = InStrRev(op.FileName, "\", , Microsoft.VisualBasic.CompareMethod.Binary)
+                    pathset = InStrRev(op.FileName, IO.Path.DirectorySeparatorChar, , Microsoft.VisualBasic.CompareMethod.Binary)
                     Dim i As Integer
                     Dim path As String
                     i = Len(op.FileName.ToString())
@@ -157,8 +157,8 @@ Partial Public Class Form1
         MyValue = MsgBox(Message, style, Title)
         If MyValue = MsgBoxResult.Yes Then
             hstryRichTextBox.Text = ""
-            If System.IO.File.Exists("C:\Program Files\Email Double Encrypter\File.log") Then
-                System.IO.File.Delete("C:\Program Files\Email Double Encrypter\File.log")
+            If System.IO.File.Exists("/Program Files/Email Double Encrypter/File.log") Then
+                System.IO.File.Delete("/Program Files/Email Double Encrypter/File.log")
             End If
         Else
             Exit Sub
@@ -183,7 +183,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub atchfleMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles atchfleMenuItem.Click
-        OpenFileDialog1.InitialDirectory = "C:\Program Files\Email Double Encrypter\Files"
+        OpenFileDialog1.InitialDirectory = "/Program Files/Email Double Encrypter/Files"
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If attachTextBox1.Text = "" Then
@@ -212,7 +212,7 @@ Partial Public Class Form1
             MsgBox("You must register to access ths feature.", MsgBoxStyle.Information)
             Return
         End If
-        OpenFileDialog1.InitialDirectory = "C:\Program Files\Email Double Encrypter\Files"
+        OpenFileDialog1.InitialDirectory = "/Program Files/Email Double Encrypter/Files"
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If attachTextBox1.Text = "" Then
@@ -248,8 +248,8 @@ Partial Public Class Form1
         MyValue = MsgBox(Message, style, Title)
         If MyValue = MsgBoxResult.Yes Then
             hstryRichTextBox.Text = ""
-            If System.IO.File.Exists("C:\Program Files\Email Double Encrypter\File.log") Then
-                System.IO.File.Delete("C:\Program Files\Email Double Encrypter\File.log")
+            If System.IO.File.Exists("/Program Files/Email Double Encrypter/File.log") Then
+                System.IO.File.Delete("/Program Files/Email Double Encrypter/File.log")
             End If
             hstryRichTextBox.Text = ""
 

@@ -243,12 +243,12 @@ Partial Public Class Form1
                     msgcnttext = msgcnttext + 1
                     msgcntTextBox.Text = msgcnttext.ToString
 
-                    If Not IO.Directory.Exists("C:\Program Files\Email Double Encrypter\Delivery\" + editstrgdate.ToString) Then
-                        IO.Directory.CreateDirectory("C:\Program Files\Email Double Encrypter\Delivery\" + editstrgdate.ToString)
+                    If Not IO.Directory.Exists("/Program Files/Email Double Encrypter/Delivery/" + editstrgdate.ToString) Then
+                        IO.Directory.CreateDirectory("/Program Files/Email Double Encrypter/Delivery/" + editstrgdate.ToString)
 
                     End If
 
-                    Dim snddirect As String = "C:\Program Files\Email Double Encrypter\Delivery\" + editstrgdate + "\message" + msgcntTextBox.Text.ToString
+                    Dim snddirect As String = "/Program Files/Email Double Encrypter/Delivery/" + editstrgdate + "/message" + msgcntTextBox.Text.ToString
 
                     If Not IO.Directory.Exists(snddirect) = True Then
                         IO.Directory.CreateDirectory(snddirect)
@@ -265,16 +265,16 @@ Partial Public Class Form1
                     Dim bodytxtname As String
 
 
-                    sndtimefile = snddirect + "\time.txt"
-                    sndfilerctxtname = snddirect + "\recipient" + ".txt".ToString
-                    subjfname = snddirect + "\subject" + ".txt".ToString
-                    bodytxtname = snddirect + "\body" + ".txt".ToString
+                    sndtimefile = snddirect + "/time.txt"
+                    sndfilerctxtname = snddirect + "/recipient" + ".txt".ToString
+                    subjfname = snddirect + "/subject" + ".txt".ToString
+                    bodytxtname = snddirect + "/body" + ".txt".ToString
 
-                    attcht1 = snddirect + "\attach1" + ".txt".ToString
-                    attcht2 = snddirect + "\attach2" + ".txt".ToString
-                    attcht3 = snddirect + "\attach3" + ".txt".ToString
-                    attcht4 = snddirect + "\attach4" + ".txt".ToString
-                    attcht5 = snddirect + "\attach5" + ".txt".ToString
+                    attcht1 = snddirect + "/attach1" + ".txt".ToString
+                    attcht2 = snddirect + "/attach2" + ".txt".ToString
+                    attcht3 = snddirect + "/attach3" + ".txt".ToString
+                    attcht4 = snddirect + "/attach4" + ".txt".ToString
+                    attcht5 = snddirect + "/attach5" + ".txt".ToString
 
                     If Not IO.File.Exists(sndtimefile) Then
                         Dim fs As New IO.FileStream(sndtimefile, IO.FileMode.Create)
@@ -357,7 +357,7 @@ Partial Public Class Form1
 
                 ' This runs whether or not the user answered Yes. It appends every date folder
                 ' without clearing the list first, so each call adds the whole set again.
-                For Each flder As String In IO.Directory.GetDirectories("C:\Program Files\Email Double Encrypter\Delivery\")
+                For Each flder As String In IO.Directory.GetDirectories("/Program Files/Email Double Encrypter/Delivery/")
                     flderscntListBox.Items.Add(flder.ToString)
 
                 Next
@@ -450,7 +450,7 @@ Partial Public Class Form1
                 ' second. A message is sent only if a checked tick lands on that exact second.
                 If todtim.ToString = foldertm.ToString Then
 
-                    receivetxt = msgstosendfldrListBox.Items.Item(scntmsg).ToString + "\recipient.txt"
+                    receivetxt = msgstosendfldrListBox.Items.Item(scntmsg).ToString + "/recipient.txt"
                     reader = New IO.StreamReader(receivetxt)
                     ' Only the first line of recipient.txt and subject.txt is read. Any further
                     ' lines are ignored.
@@ -458,14 +458,14 @@ Partial Public Class Form1
                     RecipientTextBoxA.Text = sndrecv.ToString
                     reader.Close()
 
-                    subjf = msgstosendfldrListBox.Items.Item(scntmsg).ToString + "\subject.txt"
+                    subjf = msgstosendfldrListBox.Items.Item(scntmsg).ToString + "/subject.txt"
                     reader2 = New IO.StreamReader(subjf)
                     sndsbj = reader2.ReadLine
                     SubjectTextBoxA.Text = sndsbj.ToString
                     reader2.Close()
 
 
-                    bodytxt = msgstosendfldrListBox.Items.Item(scntmsg).ToString + "\body.txt"
+                    bodytxt = msgstosendfldrListBox.Items.Item(scntmsg).ToString + "/body.txt"
                     bdytxt = bodytxt.ToString
 
                     ' The body is loaded as plain text, so line breaks come back but formatting

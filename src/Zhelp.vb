@@ -1,0 +1,3 @@
+Public Class Zhelp
+
+End Class
