@@ -88,7 +88,7 @@ Partial Class Contacts
         Me.ListBox1.Location = New System.Drawing.Point(456, 85)
         Me.ListBox1.Name = "ListBox1"
         Me.ListBox1.Size = New System.Drawing.Size(268, 429)
-        Me.ListBox1.Sorted = True
+        Me.ListBox1.Sorted = False
         Me.ListBox1.TabIndex = 0
         '
         'ContextMenuStrip1
@@ -280,7 +280,7 @@ Partial Class Contacts
         Me.ListBox2.Location = New System.Drawing.Point(742, 85)
         Me.ListBox2.Name = "ListBox2"
         Me.ListBox2.Size = New System.Drawing.Size(283, 429)
-        Me.ListBox2.Sorted = True
+        Me.ListBox2.Sorted = False
         Me.ListBox2.TabIndex = 20
         Me.ListBox2.Visible = False
         '

@@ -223,7 +223,7 @@ Public Class Contacts
     End Sub
     Private Sub Contacts_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
-
+        wndwtest()
         getbackcolors()
         Dim contctfiles As String = "/Program Files/Email Double Encrypter/Contacts/".ToString
 

@@ -95,7 +95,7 @@ Public Class Cradentials
 
     End Sub
     Sub saveusremail()
-        Dim siteRoot As String = usrTextBox.Text.ToString
+        Dim siteRoot As String = sndrTextBox.Text.ToString
 
         Dim rkey As RegistryKey
         rkey = Registry.CurrentUser.OpenSubKey("SOFTWARE\\Email Double Encrypter\\Email Sender", True)

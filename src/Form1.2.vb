@@ -793,7 +793,7 @@ Partial Public Class Form1
         Me.msgstosenddatListBox.Location = New System.Drawing.Point(303, 277)
         Me.msgstosenddatListBox.Name = "msgstosenddatListBox"
         Me.msgstosenddatListBox.Size = New System.Drawing.Size(140, 344)
-        Me.msgstosenddatListBox.Sorted = True
+        Me.msgstosenddatListBox.Sorted = False
         Me.msgstosenddatListBox.TabIndex = 333
         Me.msgstosenddatListBox.Visible = False
         'msgstosendfldrListBox
@@ -805,7 +805,7 @@ Partial Public Class Form1
         Me.msgstosendfldrListBox.Location = New System.Drawing.Point(671, 277)
         Me.msgstosendfldrListBox.Name = "msgstosendfldrListBox"
         Me.msgstosendfldrListBox.Size = New System.Drawing.Size(492, 344)
-        Me.msgstosendfldrListBox.Sorted = True
+        Me.msgstosendfldrListBox.Sorted = False
         Me.msgstosendfldrListBox.TabIndex = 334
         Me.msgstosendfldrListBox.Visible = False
         'msgstosendtimeListBox
@@ -817,7 +817,7 @@ Partial Public Class Form1
         Me.msgstosendtimeListBox.Location = New System.Drawing.Point(459, 277)
         Me.msgstosendtimeListBox.Name = "msgstosendtimeListBox"
         Me.msgstosendtimeListBox.Size = New System.Drawing.Size(191, 344)
-        Me.msgstosendtimeListBox.Sorted = True
+        Me.msgstosendtimeListBox.Sorted = False
         Me.msgstosendtimeListBox.TabIndex = 335
         Me.msgstosendtimeListBox.Visible = False
         'sndTimer

@@ -358,7 +358,7 @@ Partial Public Class Form1
     Public Sub EncodeFile(ByVal srcFile As String, ByVal destfile As String)
 
         Dim fs As New IO.FileStream(srcFile, IO.FileMode.Open)
-        Dim data(fs.Length) As Byte
+        Dim data(fs.Length - 1) As Byte
         fs.Read(data, 0, fs.Length)
         fs.Close()
         Dim str As String = Convert.ToBase64String(data)

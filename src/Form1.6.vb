@@ -87,7 +87,7 @@ Partial Public Class Form1
                         For Each zed In Zip
                             l = zed.FileName.ToString
                             If zed.FileName.Contains(".txt") Then
-                                zed.ExtractWithPassword(path, "123".ToString)
+                                zed.ExtractWithPassword(path, savdpasswordTextBox.Text.ToString)
                                 System.Windows.Forms.Application.DoEvents()
                                 RichTextBox1.LoadFile(path + l, RichTextBoxStreamType.PlainText)
                             End If

@@ -298,9 +298,10 @@ Partial Public Class Form1
                     End If
 
                     Dim writstm1 As New IO.StreamWriter(sndtimefile)
-                    ' ":00" adds a seconds field to the selected time, so the stored time can be
-                    ' compared against a clock string that includes seconds.
-                    writstm1.WriteLine(ComboBox1.SelectedText.ToString + ":00".ToString)
+                    ' The picked time is stored as the list shows it, which is how the clock prints
+                    ' it with seconds (e.g. "1:00:00 PM"), so it can be compared against
+                    ' DateTime.Now.ToString.
+                    writstm1.WriteLine(ComboBox1.Text.ToString)
                     writstm1.Close()
 
                     Dim writstm3 As New IO.StreamWriter(sndfilerctxtname)
@@ -471,6 +472,14 @@ Partial Public Class Form1
                     ' The body is loaded as plain text, so line breaks come back but formatting
                     ' from RichTextBox1 does not.
                     RichTextBox1a.LoadFile(bdytxt.ToString, RichTextBoxStreamType.PlainText)
+
+                    ' attachN.txt holds the path of attachment N; a missing file leaves its box empty.
+                    Dim atchboxes() As TextBox = {attachTextBox1a, attachTextBox2a, attachTextBox3a, attachTextBox4a, attachTextBox5a}
+                    For atchn As Integer = 1 To 5
+                        Dim atchfile As String = msgstosendfldrListBox.Items.Item(scntmsg).ToString + "/attach" + atchn.ToString + ".txt"
+                        atchboxes(atchn - 1).Text = ""
+                        If IO.File.Exists(atchfile) Then atchboxes(atchn - 1).Text = IO.File.ReadAllLines(atchfile)(0)
+                    Next
                     sendscheduledmail()
 
                 End If

@@ -1,0 +1,75 @@
+Imports System.Reflection
+Imports System.Threading
+
+' Drives the running program from the test thread: actions run on its UI thread, and the modal
+' windows they open (message boxes, Mono's file, colour and font dialogs, Dialog1) are answered by
+' clicking one of their buttons, as a user would.
+Friend Module Ui
+    Public Const Install As String = "/Program Files/Email Double Encrypter/"
+    Public Main As Form1
+
+    Function Begin(ByVal action As Action) As IAsyncResult
+        Return Main.BeginInvoke(action)
+    End Function
+
+    Sub Finish(ByVal started As IAsyncResult)
+        If Not started.AsyncWaitHandle.WaitOne(30000) Then Throw New TimeoutException("Still waiting on: " & Read(Function() Said(TopDialog())))
+        Main.EndInvoke(started)
+    End Sub
+
+    Sub Run(ByVal action As Action)
+        Finish(Begin(action))
+    End Sub
+
+    Function Read(Of T)(ByVal value As Func(Of T)) As T
+        Return CType(Main.Invoke(value), T)
+    End Function
+
+    ' Waits for a modal window with the given button, types fileName into a file dialog's name box
+    ' when one is given, clicks the button and returns what the window said.
+    Function Answer(ByVal button As String, Optional ByVal fileName As String = Nothing) As String
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(20)
+        Do
+            Dim text As String = Read(Function() Click(TopDialog(), button, fileName))
+            If text IsNot Nothing Then Return text
+            If DateTime.Now > deadline Then Throw New TimeoutException("No window with a " & button & " button; open: " & Read(Function() Said(TopDialog())))
+            Thread.Sleep(100)
+        Loop
+    End Function
+
+    ' Runs an action that opens modal windows and answers them in turn; returns what each said.
+    Function Answers(ByVal action As Action, ParamArray buttons() As String) As String()
+        Dim started As IAsyncResult = Begin(action)
+        Dim texts As String() = buttons.Select(Function(b) Answer(b)).ToArray()
+        Finish(started)
+        Return texts
+    End Function
+
+    Function OpenForm(Of T As Form)() As T
+        Return Read(Function() Application.OpenForms.OfType(Of T)().LastOrDefault())
+    End Function
+
+    Function Click(ByVal window As Form, ByVal button As String, Optional ByVal fileName As String = Nothing) As String
+        If window Is Nothing Then Return Nothing
+        Dim target As Button = Controls(Of Button)(window).FirstOrDefault(Function(b) b.Text.Replace("&", "") = button)
+        If target Is Nothing Then Return Nothing
+        If fileName IsNot Nothing Then Controls(Of ComboBox)(window).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+        Dim text As String = Said(window)
+        target.PerformClick()
+        Return text
+    End Function
+
+    Private Function TopDialog() As Form
+        Return Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)
+    End Function
+
+    Private Function Said(ByVal window As Form) As String
+        If window Is Nothing Then Return "(nothing)"
+        Dim message As FieldInfo = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(message Is Nothing, window.Text, CStr(message.GetValue(window)))
+    End Function
+
+    Function Controls(Of T As Control)(ByVal parent As Control) As IEnumerable(Of T)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) New Control() {c}.Concat(Controls(Of Control)(c))).OfType(Of T)()
+    End Function
+End Module
