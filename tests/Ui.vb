@@ -25,12 +25,12 @@ Friend Module Ui
         Return CType(Main.Invoke(value), T)
     End Function
 
-    ' Waits for a modal window with the given button, types fileName into a file dialog's name box
-    ' when one is given, clicks the button and returns what the window said.
-    Function Answer(ByVal button As String, Optional ByVal fileName As String = Nothing) As String
+    ' Waits for a modal window with the given button, types into it when typed is given (a file
+    ' dialog's name box, or Dialog1's password box), clicks the button and returns what it said.
+    Function Answer(ByVal button As String, Optional ByVal typed As String = Nothing) As String
         Dim deadline As DateTime = DateTime.Now.AddSeconds(20)
         Do
-            Dim text As String = Read(Function() Click(TopDialog(), button, fileName))
+            Dim text As String = Read(Function() Click(TopDialog(), button, typed))
             If text IsNot Nothing Then Return text
             If DateTime.Now > deadline Then Throw New TimeoutException("No window with a " & button & " button; open: " & Read(Function() Said(TopDialog())))
             Thread.Sleep(100)
@@ -49,15 +49,24 @@ Friend Module Ui
         Return Read(Function() Application.OpenForms.OfType(Of T)().LastOrDefault())
     End Function
 
-    Function Click(ByVal window As Form, ByVal button As String, Optional ByVal fileName As String = Nothing) As String
+    Function Click(ByVal window As Form, ByVal button As String, Optional ByVal typed As String = Nothing) As String
         If window Is Nothing Then Return Nothing
         Dim target As Button = Controls(Of Button)(window).FirstOrDefault(Function(b) b.Text.Replace("&", "") = button)
         If target Is Nothing Then Return Nothing
-        If fileName IsNot Nothing Then Controls(Of ComboBox)(window).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+        If typed IsNot Nothing Then
+            Dim nameBox As Control = Controls(Of ComboBox)(window).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+            If nameBox Is Nothing Then nameBox = Controls(Of TextBox)(window).First()
+            nameBox.Text = typed
+        End If
         Dim text As String = Said(window)
         target.PerformClick()
         Return text
     End Function
+
+    ' Raises a control's Click as a mouse click on it does (labels and pictures have no PerformClick).
+    Sub ClickOn(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
 
     Private Function TopDialog() As Form
         Return Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)
