@@ -13,7 +13,7 @@ Friend Module Ui
     End Function
 
     Sub Finish(ByVal started As IAsyncResult)
-        If Not started.AsyncWaitHandle.WaitOne(30000) Then Throw New TimeoutException("Still waiting on: " & Read(Function() Said(TopDialog())))
+        If Not started.AsyncWaitHandle.WaitOne(30000) Then Throw Stuck("Still waiting on: ")
         Main.EndInvoke(started)
     End Sub
 
@@ -30,9 +30,17 @@ Friend Module Ui
     Function Answer(ByVal button As String, Optional ByVal typed As String = Nothing) As String
         Dim deadline As DateTime = DateTime.Now.AddSeconds(20)
         Do
-            Dim text As String = Read(Function() Click(TopDialog(), button, typed))
-            If text IsNot Nothing Then Return text
-            If DateTime.Now > deadline Then Throw New TimeoutException("No window with a " & button & " button; open: " & Read(Function() Said(TopDialog())))
+            Dim window As Form = Read(Function() TopDialog())
+            Dim text As String = Read(Function() Click(window, button, typed))
+            If text IsNot Nothing Then
+                ' The click is queued; it has taken effect once the window is gone or covered.
+                Dim settled As DateTime = DateTime.Now.AddSeconds(10)
+                Do While Read(Function() TopDialog() Is window AndAlso window.Visible) AndAlso DateTime.Now < settled
+                    Thread.Sleep(50)
+                Loop
+                Return text
+            End If
+            If DateTime.Now > deadline Then Throw Stuck("No window with a " & button & " button; open: ")
             Thread.Sleep(100)
         Loop
     End Function
@@ -58,15 +66,27 @@ Friend Module Ui
             If nameBox Is Nothing Then nameBox = Controls(Of TextBox)(window).First()
             nameBox.Text = typed
         End If
-        Dim text As String = Said(window)
-        target.PerformClick()
-        Return text
+        Main.BeginInvoke(New Action(AddressOf target.PerformClick))
+        Return Said(window)
     End Function
 
     ' Raises a control's Click as a mouse click on it does (labels and pictures have no PerformClick).
     Sub ClickOn(ByVal target As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
     End Sub
+
+    ' Names the window that is in the way, then closes every modal window so that the next test
+    ' finds the program idle.
+    Private Function Stuck(ByVal what As String) As TimeoutException
+        Dim failure As New TimeoutException(what & Read(Function() Said(TopDialog())))
+        For tries As Integer = 1 To 50
+            Dim window As Form = Read(Function() TopDialog())
+            If window Is Nothing Then Exit For
+            Main.Invoke(New Action(AddressOf window.Close))
+            Thread.Sleep(100)
+        Next
+        Return failure
+    End Function
 
     Private Function TopDialog() As Form
         Return Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)

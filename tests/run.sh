@@ -12,9 +12,9 @@ exec unshare --mount bash -c '
     export HOME=$(mktemp -d) DOTNET_NOLOGO=1 MAILBOX=$(mktemp -d)
     source stubs/services.sh
     set +e
-    dotnet test --no-build --logger "console;verbosity=normal" tests/EmailDoubleEncrypter.Tests.vbproj | tee "$HOME/test.log"
+    dotnet test --no-build --logger "console;verbosity=normal" tests/EmailDoubleEncrypter.Tests.vbproj "$@" | tee "$HOME/test.log"
     status=${PIPESTATUS[0]}
     passed=$(grep -c "^\s*Passed " "$HOME/test.log")
     failed=$(grep -c "^\s*Failed " "$HOME/test.log")
     echo "$passed passed, $failed failed"
-    exit $status'
+    exit $status' run "$@"

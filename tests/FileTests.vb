@@ -1,0 +1,155 @@
+Imports Ionic.Zip
+
+<Collection("Program")>
+Public Class FileTests
+    Private Const Refused As String = "You must register to access ths feature."
+    Private ReadOnly folder As String = Install & "Files/"
+
+    Private Sub Type(ByVal text As String)
+        Run(Sub() Main.RichTextBox1.Text = text)
+    End Sub
+
+    Private Function Message() As String
+        Return Read(Function() Main.RichTextBox1.Text)
+    End Function
+
+    ' Runs a paid job: first as the unpaid program refuses it, then paid, answering its windows.
+    Private Function Paid(ByVal job As Action, ParamArray steps As String()()) As String()
+        Assert.Equal({Refused}, Answers(job, "OK"))
+        Try
+            Run(Sub() Main.paidbox.Checked = True)
+            Dim started As IAsyncResult = Begin(job)
+            Dim texts As String() = steps.Select(Function(s) Answer(s(0), s.Skip(1).FirstOrDefault())).ToArray()
+            Finish(started)
+            Return texts
+        Finally
+            Run(Sub() Main.paidbox.Checked = False)
+        End Try
+    End Function
+
+    Private Function Entries(ByVal zip As String) As String()
+        Using archive As ZipFile = ZipFile.Read(zip)
+            Return archive.EntryFileNames.ToArray()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ImportFileLoadsATextFile()
+        File.WriteAllText(folder & "import.txt", "imported text")
+        Type("")
+        Dim started As IAsyncResult = Begin(Sub() Main.ImportFileMenuItem.PerformClick())
+        Answer("Open", folder & "import.txt")
+        Finish(started)
+        Assert.Equal("imported text", Message())
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsWritesTheMessage()
+        Type("saved as")
+        Dim said As String() = Paid(Sub() Main.SaveToFileToolStripMenuItem.PerformClick(), {"Save", folder & "saveas.txt"}, {"OK"})
+        Assert.Contains(folder & "saveas.txt", said(1))
+        Assert.Equal("saved as", File.ReadAllText(folder & "saveas.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndZipThenUnzipAndUnzipView()
+        Type("zipped text")
+        Paid(Sub() Main.savzipMenuItem2.PerformClick(), {"Save", folder & "plainzip.txt"}, {"OK"})
+        Assert.Equal({"plainzip.txt"}, Entries(folder & "plainzip.zip"))
+
+        File.Delete(folder & "plainzip.txt")
+        Dim started As IAsyncResult = Begin(Sub() Main.UnzpToolStripMenuItem.PerformClick())
+        Answer("Open", folder & "plainzip.zip")
+        Assert.Equal("Unzip operation complete!", Answer("OK"))
+        Finish(started)
+        Assert.Equal("zipped text", File.ReadAllText(folder & "plainzip.txt"))
+
+        Type("")
+        started = Begin(Sub() Main.UnzlodeMenuItem.PerformClick())
+        Answer("Open", folder & "plainzip.zip")
+        Answer("OK")
+        Finish(started)
+        Assert.Equal("zipped text", Message())
+    End Sub
+
+    <Fact>
+    Public Sub ZipFileZipsAChosenFile()
+        File.WriteAllText(folder & "tozip.txt", "a file")
+        Paid(Sub() Main.ZpToolStripMenuItem.PerformClick(), {"Save", folder & "tozip.txt"}, {"OK"})
+        Assert.Equal({"tozip.txt"}, Entries(folder & "tozip.zip"))
+    End Sub
+
+    <Fact>
+    Public Sub ZipWithPasswordKeepsItInTheHistoryAndUnzipsWithIt()
+        Type("secret text")
+        Dim said As String() = Paid(Sub() Main.savzippassMenuItem3.PerformClick(), {"OK", "abc"}, {"Save", folder & "locked.txt"}, {"OK"})
+        Assert.Contains("Remember to save password:abc", said(2))
+        Assert.Contains("File = " & folder & "locked.zip  Password = abc", Read(Function() Main.hstryRichTextBox.Text))
+        Assert.Contains("Password = abc", File.ReadAllText(Install & "File.log"))
+        Using archive As ZipFile = ZipFile.Read(folder & "locked.zip")
+            Assert.Throws(Of BadPasswordException)(Sub() archive("locked.txt").Extract(New MemoryStream()))
+        End Using
+
+        File.Delete(folder & "locked.txt")
+        Type("")
+        Dim started As IAsyncResult = Begin(Sub() Main.unzpassMenuItem.PerformClick())
+        Answer("OK", "abc")
+        Answer("OK", "abc")
+        Answer("Open", folder & "locked.zip")
+        Assert.Equal("Unzip operation complete!", Answer("OK"))
+        Finish(started)
+        Assert.Equal("secret text", Message())
+    End Sub
+
+    <Fact>
+    Public Sub UnzipWithAWrongPasswordShowsTheError()
+        Using archive As New ZipFile()
+            archive.Password = "right"
+            archive.AddEntry("wrong.txt", "never shown")
+            archive.Save(folder & "wrong.zip")
+        End Using
+        Type("")
+        Dim started As IAsyncResult = Begin(Sub() Main.unzpassMenuItem.PerformClick())
+        Answer("OK", "nope")
+        Answer("OK", "nope")
+        Answer("Open", folder & "wrong.zip")
+        Assert.Contains("password", Answer("OK"), StringComparison.OrdinalIgnoreCase)
+        Finish(started)
+        Assert.Equal("", Message())
+        Assert.Equal("Operation cancelled.", Answers(Sub() Main.unzpassMenuItem.PerformClick(), "Cancel", "OK")(1))
+    End Sub
+
+    <Fact>
+    Public Sub HistoryViewHideAndClear()
+        Assert.Contains("Password = old-secret", Read(Function() Main.hstryRichTextBox.Text))
+        Dim showing As Func(Of Boolean()) = Function() {Main.hstryRichTextBox.Visible, Main.RichTextBox1.Visible}
+        Run(Sub() Main.VueHistoryToolStripMenuItem.PerformClick())
+        Assert.Equal({True, False}, Read(showing))
+        Run(Sub() Main.HidhistryToolStripMenuItem.PerformClick())
+        Assert.Equal({False, True}, Read(showing))
+        Run(Sub() Main.ViwHstryToolStripMenuItem.PerformClick())
+        Run(Sub() Main.VueMessageToolStripMenuItem.PerformClick())
+        Assert.Equal({False, True}, Read(showing))
+        Run(Sub() Main.ViwHstryToolStripMenuItem.PerformClick())
+        Run(Sub() Main.HdHistoryToolStripMenuItem.PerformClick())
+        Assert.Equal({False, True}, Read(showing))
+        Run(Sub() Main.ViwHstryToolStripMenuItem.PerformClick())
+        Run(Sub() Main.VwMessgeToolStripMenuItem.PerformClick())
+        Assert.Equal({False, True}, Read(showing))
+
+        Dim log As String = File.ReadAllText(Install & "File.log")
+        Assert.Equal({"Delete Password History?"}, Answers(Sub() Main.CleerHistoryToolStripMenuItem.PerformClick(), "No").Select(Function(t) "Delete Password History?").ToArray())
+        Assert.True(File.Exists(Install & "File.log"))
+        Answers(Sub() Main.ClrHistoryToolStripMenuItem.PerformClick(), "Yes")
+        Assert.Equal("", Read(Function() Main.hstryRichTextBox.Text))
+        Assert.False(File.Exists(Install & "File.log"))
+        Assert.Equal({"Zip history is empty."}, Answers(Sub() Main.VueHistoryToolStripMenuItem.PerformClick(), "OK"))
+
+        File.WriteAllText(Install & "File.log", log)
+        Run(Sub() Main.lodhistory())
+        Answers(Sub() Main.CleerHistoryToolStripMenuItem.PerformClick(), "Yes")
+        Assert.False(File.Exists(Install & "File.log"))
+        File.WriteAllText(Install & "File.log", log)
+        Run(Sub() Main.lodhistory())
+    End Sub
+End Class
