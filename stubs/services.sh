@@ -11,7 +11,7 @@ certs=$(mktemp -d)
 openssl req -x509 -newkey rsa:2048 -nodes -days 2 -subj /CN=localhost -addext subjectAltName=DNS:localhost \
     -keyout "$certs/key.pem" -out "$certs/cert.pem" 2>/dev/null
 cert-sync --quiet --user "$certs/cert.pem"
-/usr/bin/python3 -W ignore::DeprecationWarning "$stubs/smtp_server.py" "$MAILBOX" "$certs/cert.pem" "$certs/key.pem" &
+/usr/bin/python3 -W ignore "$stubs/smtp_server.py" "$MAILBOX" "$certs/cert.pem" "$certs/key.pem" &
 stub_pids+=($!)
 
 mono "$stubs/VendorServer/bin/Debug/net48/VendorServer.exe" 8765 &

@@ -23,7 +23,7 @@ class Mailbox:
 
 def authenticate(server, session, envelope, mechanism, auth_data):
     given = (auth_data.login, auth_data.password) if isinstance(auth_data, LoginPassword) else None
-    return AuthResult(success=given == ACCOUNT)
+    return AuthResult(success=given == ACCOUNT, handled=False)
 
 
 context = ssl.SSLContext(ssl.PROTOCOL_TLS_SERVER)
