@@ -1,0 +1,50 @@
+Imports Microsoft.Win32
+
+<Collection("Program")>
+Public Class SettingsTests
+
+    Private Shared Function Stored(ByVal key As String, ByVal name As String) As Object
+        Return Registry.CurrentUser.OpenSubKey("SOFTWARE\\Email Double Encrypter\\" & key).GetValue(name)
+    End Function
+
+    <Fact>
+    Public Sub SaveChecksEachFieldStoresThemAndTheNextStartReadsThemBack()
+        Run(Sub() Main.SettingsToolStripMenuItem1.PerformClick())
+        Dim settings As Cradentials = OpenForm(Of Cradentials)()
+        Dim save As Func(Of String) = Function() Answers(Sub() settings.savButton.PerformClick(), "OK")(0)
+        Run(Sub()
+                settings.usrTextBox.Text = ""
+                settings.psswrdTextBox.Text = ""
+                settings.srvrhstTextBox.Text = ""
+                settings.sndrTextBox.Text = ""
+            End Sub)
+        Assert.Equal("No user name entered!", save())
+        Run(Sub() settings.usrTextBox.Text = "tester")
+        Assert.Equal("No password entered!", save())
+        Run(Sub() settings.psswrdTextBox.Text = "secret")
+        Assert.Equal("No server host name entered", save())
+        Run(Sub() settings.srvrhstTextBox.Text = "localhost")
+        Assert.Equal("No sender email address entered", save())
+        Run(Sub() settings.sndrTextBox.Text = "me@localhost")
+        Assert.Equal("Settings saved!", save())
+        Assert.Null(OpenForm(Of Cradentials)())
+
+        Assert.Equal("tester", Stored("Email User name", "User Name"))
+        Assert.Equal("localhost", Stored("Email Server", "Host"))
+        Assert.Equal("me@localhost", Stored("Email Sender", "Sender Email"))
+        Assert.Equal({"c2VjcmV0"}, File.ReadAllLines(Install & "crdntl.txt"))
+
+        Dim boxes As Func(Of String()) = Function() {Main.userTextBox.Text, Main.passwordTextBox.Text, Main.srvrhostTextBox.Text, Main.sndrTextBox.Text}
+        Run(Sub()
+                Main.userTextBox.Text = ""
+                Main.passwordTextBox.Text = ""
+                Main.srvrhostTextBox.Text = ""
+                Main.sndrTextBox.Text = ""
+                Main.getdefaultemail()
+                Main.getemailusername()
+                Main.getemailpassword()
+                Main.getemailserverhost()
+            End Sub)
+        Assert.Equal({"tester", "secret", "localhost", "me@localhost"}, Read(boxes))
+    End Sub
+End Class
