@@ -2,6 +2,7 @@
 # accepted, as Mono's SmtpClient offers nothing newer) and AUTH for one account, user "tester" with
 # password "secret". Every message it accepts is written whole into the mailbox folder given as the
 # first argument, one .eml file each. Run by Debian's /usr/bin/python3 with python3-aiosmtpd.
+import logging
 import ssl
 import sys
 import threading
@@ -11,6 +12,7 @@ from pathlib import Path
 from aiosmtpd.controller import Controller
 from aiosmtpd.smtp import AuthResult, LoginPassword
 
+logging.getLogger("mail.log").setLevel(logging.ERROR)
 ACCOUNT = (b"tester", b"secret")
 mailbox, cert, key = Path(sys.argv[1]), sys.argv[2], sys.argv[3]
 

@@ -138,7 +138,7 @@ Public Class FileTests
         Assert.Equal({False, True}, Read(showing))
 
         Dim log As String = File.ReadAllText(Install & "File.log")
-        Assert.Equal({"Delete Password History?"}, Answers(Sub() Main.CleerHistoryToolStripMenuItem.PerformClick(), "No").Select(Function(t) "Delete Password History?").ToArray())
+        Assert.Contains("record of saved passwords?", Answers(Sub() Main.CleerHistoryToolStripMenuItem.PerformClick(), "No")(0))
         Assert.True(File.Exists(Install & "File.log"))
         Answers(Sub() Main.ClrHistoryToolStripMenuItem.PerformClick(), "Yes")
         Assert.Equal("", Read(Function() Main.hstryRichTextBox.Text))
