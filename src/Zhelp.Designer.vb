@@ -14,6 +14,7 @@ Partial Class Zhelp
         Me.hlpTextBox.Name = "hlpTextBox"
         Me.hlpTextBox.ReadOnly = True
         Me.hlpTextBox.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.hlpTextBox.TabStop = False
         Me.hlpTextBox.Text = "Email Double Encrypter help" & vbCrLf & vbCrLf & _
             "Encrypt: the message text is set in a symbol font, then saved to Files/Safe.txt and turned into base64 text. Decrypt turns it back into readable text." & vbCrLf & _
             "New Message: clears the recipient, subject, message and attachments." & vbCrLf & _

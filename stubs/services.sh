@@ -7,10 +7,14 @@ export MAILBOX=${MAILBOX:-/tmp/email-double-encrypter-mailbox}
 mkdir -p "/Program Files/Email Double Encrypter"/{Files,Contacts,Pictures,Delivery} "$MAILBOX"
 stub_pids=()
 
-certs=$(mktemp -d)
-openssl req -x509 -newkey rsa:2048 -nodes -days 2 -subj /CN=localhost -addext subjectAltName=DNS:localhost \
-    -keyout "$certs/key.pem" -out "$certs/cert.pem" 2>/dev/null
-cert-sync --quiet --user "$certs/cert.pem"
+# One certificate for localhost, made the first time and trusted by Mono for this user (HOME).
+certs="$HOME/.config/email-double-encrypter-smtp"
+if [ ! -f "$certs/cert.pem" ]; then
+    mkdir -p "$certs"
+    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj /CN=localhost -addext subjectAltName=DNS:localhost \
+        -keyout "$certs/key.pem" -out "$certs/cert.pem" 2>/dev/null
+    cert-sync --quiet --user "$certs/cert.pem"
+fi
 /usr/bin/python3 -W ignore "$stubs/smtp_server.py" "$MAILBOX" "$certs/cert.pem" "$certs/key.pem" &
 stub_pids+=($!)
 

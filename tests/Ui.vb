@@ -53,6 +53,11 @@ Friend Module Ui
         Return texts
     End Function
 
+    ' What the modal window on top says, or Nothing when none is open.
+    Function Showing() As String
+        Return Read(Function() If(TopDialog() Is Nothing, Nothing, Said(TopDialog())))
+    End Function
+
     Function OpenForm(Of T As Form)() As T
         Return Read(Function() Application.OpenForms.OfType(Of T)().LastOrDefault())
     End Function
