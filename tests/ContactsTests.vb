@@ -3,7 +3,6 @@ Imports Microsoft.Win32
 
 <Collection("Program")>
 Public Class ContactsTests
-    Private Const Refused As String = "You must register to access ths feature."
     Private ReadOnly folder As String = Install & "Contacts/"
 
     Private Function OpenContacts() As Contacts
@@ -107,15 +106,7 @@ Public Class ContactsTests
                 list.FirstnameTextBox.Text = "Cat"
                 list.LastnameTextBox.Text = "Cole"
             End Sub)
-        Assert.Equal({Refused}, Answers(Sub() list.brwseButton.PerformClick(), "OK"))
-        Try
-            Run(Sub() Main.paidbox.Checked = True)
-            Dim started As IAsyncResult = Begin(Sub() list.brwseButton.PerformClick())
-            Answer("Open", photo)
-            Finish(started)
-        Finally
-            Run(Sub() Main.paidbox.Checked = False)
-        End Try
+        Paid(Sub() list.brwseButton.PerformClick(), {"Open", photo})
         Assert.True(File.Exists(Install & "Pictures/ColeCat.png"))
 
         Dim importing As IAsyncResult = Begin(Sub() list.ImportPhotosMenuItem.PerformClick())

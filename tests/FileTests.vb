@@ -2,30 +2,7 @@ Imports Ionic.Zip
 
 <Collection("Program")>
 Public Class FileTests
-    Private Const Refused As String = "You must register to access ths feature."
     Private ReadOnly folder As String = Install & "Files/"
-
-    Private Sub Type(ByVal text As String)
-        Run(Sub() Main.RichTextBox1.Text = text)
-    End Sub
-
-    Private Function Message() As String
-        Return Read(Function() Main.RichTextBox1.Text)
-    End Function
-
-    ' Runs a paid job: first as the unpaid program refuses it, then paid, answering its windows.
-    Private Function Paid(ByVal job As Action, ParamArray steps As String()()) As String()
-        Assert.Equal({Refused}, Answers(job, "OK"))
-        Try
-            Run(Sub() Main.paidbox.Checked = True)
-            Dim started As IAsyncResult = Begin(job)
-            Dim texts As String() = steps.Select(Function(s) Answer(s(0), s.Skip(1).FirstOrDefault())).ToArray()
-            Finish(started)
-            Return texts
-        Finally
-            Run(Sub() Main.paidbox.Checked = False)
-        End Try
-    End Function
 
     Private Function Entries(ByVal zip As String) As String()
         Using archive As ZipFile = ZipFile.Read(zip)

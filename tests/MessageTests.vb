@@ -2,15 +2,6 @@ Imports System.Drawing
 
 <Collection("Program")>
 Public Class MessageTests
-    Private Const Refused As String = "You must register to access ths feature."
-
-    Private Sub Type(ByVal text As String)
-        Run(Sub() Main.RichTextBox1.Text = text)
-    End Sub
-
-    Private Function Message() As String
-        Return Read(Function() Main.RichTextBox1.Text)
-    End Function
 
     <Fact>
     Public Sub EncryptAndDecryptRoundTripThroughSafeTxt()
@@ -55,13 +46,7 @@ Public Class MessageTests
     <Fact>
     Public Sub CopyIsPaidPasteAndDeleteAreNot()
         Type("copied text")
-        Assert.Equal({Refused}, Answers(Sub() Main.copeencryptMenuItem.PerformClick(), "OK"))
-        Try
-            Run(Sub() Main.paidbox.Checked = True)
-            Run(Sub() Main.copeencryptMenuItem.PerformClick())
-        Finally
-            Run(Sub() Main.paidbox.Checked = False)
-        End Try
+        Paid(Sub() Main.copeencryptMenuItem.PerformClick())
         Run(Sub() Main.daleteMenu.PerformClick())
         Assert.Equal("", Message())
         Run(Sub() Main.PasteMenuItem3.PerformClick())

@@ -7,6 +7,31 @@ Imports System.Threading
 Friend Module Ui
     Public Const Install As String = "/Program Files/Email Double Encrypter/"
     Public Main As Form1
+    Public Const Refused As String = "You must register to access ths feature."
+
+    Sub Type(ByVal text As String)
+        Run(Sub() Main.RichTextBox1.Text = text)
+    End Sub
+
+    Function Message() As String
+        Return Read(Function() Main.RichTextBox1.Text)
+    End Function
+
+    ' Runs a paid job: first as the unpaid program refuses it, then paid (the test's own check),
+    ' answering its windows in turn.
+    Function Paid(ByVal job As Action, ParamArray steps As String()()) As String()
+        Assert.Equal({Refused}, Answers(job, "OK"))
+        Try
+            Run(Sub() Main.paidbox.Checked = True)
+            Dim started As IAsyncResult = Begin(job)
+            Dim texts As String() = steps.Select(Function(s) Answer(s(0), s.Skip(1).FirstOrDefault())).ToArray()
+            Finish(started)
+            Return texts
+        Finally
+            Run(Sub() Main.paidbox.Checked = False)
+        End Try
+    End Function
+
 
     Function Begin(ByVal action As Action) As IAsyncResult
         Return Main.BeginInvoke(action)
