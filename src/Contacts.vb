@@ -120,9 +120,9 @@ Public Class Contacts
         ' Each pass reads eleven lines. If a file holds more, later blocks overwrite the fields.
         Do While Srder.EndOfStream = False
 
-            ' The first read takes the company line. The next ten follow the order written in
-            ' adcontactButton_Click.
+            ' The eleven reads follow the order written in adcontactButton_Click.
             A = Srder.ReadLine()
+            TextBox1.Text = A
             A = Srder.ReadLine()
             FirstnameTextBox.Text = A
             A = Srder.ReadLine()
@@ -612,6 +612,7 @@ Public Class Contacts
                 DirectCast(ctrl, TextBox).Text = String.Empty
             End If
         Next
+        wndwtest()
         TextBox1.Focus()
         ' Setting -1 raises SelectedIndexChanged, which returns at once without loading a contact.
         ListBox1.SelectedIndex = -1
@@ -624,6 +625,7 @@ Public Class Contacts
                 DirectCast(ctrl, TextBox).Text = String.Empty
             End If
         Next
+        wndwtest()
         TextBox1.Focus()
         ListBox1.SelectedIndex = -1
     End Sub

@@ -79,6 +79,8 @@ Public Class Cradentials
             Form1.passwordTextBox.Text = psswrdTextBox.Text.ToString
             EncryptData()
             System.Windows.Forms.Application.DoEvents()
+        Else
+            psswrdTextBox.Text = ""
         End If
 
         Dim pth As String = "/Program Files/Email Double Encrypter/crdntl.txt"

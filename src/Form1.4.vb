@@ -77,6 +77,7 @@ Partial Public Class Form1
             Do While passwordFromFile.EndOfStream = False
                 Me.passwordTextBox.Text = passwordFromFile.ReadLine
             Loop
+            passwordFromFile.Close()
             Application.DoEvents()
         End If
         Dim decodedbytes As Byte() = Convert.FromBase64String(passwordTextBox.Text.ToString)

@@ -363,6 +363,7 @@ comperr:
                     For Each entry In zip
                         Dim myname As String = entry.FileName.ToString
                         If entry.FileName.Contains(".txt") Then
+                            entry.Extract(destDir, ExtractExistingFileAction.OverwriteSilently)
                             RichTextBox1.LoadFile(destDir & myname, RichTextBoxStreamType.PlainText)
                         End If
                     Next

@@ -67,11 +67,12 @@ Partial Public Class Form1
         op.InitialDirectory = "/Program Files/Email Double Encrypter/Files/"
         op.Filter = "Zip Files|*.Zip"
         op.FileName = ""
-        If Dialog1.ShowDialog = DialogResult.Cancel Then
+        Dim answer As DialogResult = Dialog1.ShowDialog
+        If answer = DialogResult.Cancel Then
             MsgBox("Operation cancelled.", MsgBoxStyle.Information)
             Return
         End If
-        If Dialog1.ShowDialog = DialogResult.OK Then
+        If answer = DialogResult.OK Then
             If op.ShowDialog = DialogResult.OK Then
                 Try
                     Dim pathset As Integer

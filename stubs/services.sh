@@ -23,7 +23,7 @@ stub_pids+=($!)
 export http_proxy=http://127.0.0.1:8765
 
 if [ -z "$DISPLAY" ]; then
-    Xvfb :97 -screen 0 1280x1024x24 -nolisten tcp &
+    Xvfb :97 -screen 0 1600x1000x24 -nolisten tcp &
     stub_pids+=($!)
     export DISPLAY=:97
 fi

@@ -60,23 +60,25 @@ Public Class ContactsTests
 
     <Fact>
     Public Sub PickEditRemoveAndNewContactWorkOnTheContactPicked()
-        File.WriteAllLines(folder & "AdamsBob.txt", {"", "Bob", "-", "Adams", "", "Boston", "", "", "", "", "bob@example.com"})
+        File.WriteAllLines(folder & "AdamsBob.txt", {"Northwind", "Bob", "-", "Adams", "", "Boston", "", "", "", "", "bob@example.com"})
         Picture("LeeAnn.png")
         File.Copy(Install & "Files/LeeAnn.png", Install & "Pictures/LeeAnn.png", True)
         Dim list As Contacts = OpenContacts()
         Assert.Equal({"Ann Lee", "Bob Adams"}, Names(list).OrderBy(Function(n) n))
 
+        Dim shown As Func(Of String()) = Function() {list.TextBox1.Text, list.FirstnameTextBox.Text, list.LastnameTextBox.Text, list.emailTextBox.Text}
+        Dim photoShown As Func(Of Boolean) = Function() list.PictureBox1.Visible AndAlso list.PictureBox1.Image IsNot Nothing
         Pick(list, "Ann Lee")
-        Assert.Equal({"Ann", "Lee", "ann@example.com"}, Read(Function() {list.FirstnameTextBox.Text, list.LastnameTextBox.Text, list.emailTextBox.Text}))
-        Assert.True(Read(Function() list.PictureBox1.Visible AndAlso list.PictureBox1.Image IsNot Nothing))
+        Assert.Equal({"Acme", "Ann", "Lee", "ann@example.com"}, Read(shown))
+        Assert.True(Read(photoShown))
         Pick(list, "Bob Adams")
-        Assert.Equal({"Bob", "Adams", "bob@example.com"}, Read(Function() {list.FirstnameTextBox.Text, list.LastnameTextBox.Text, list.emailTextBox.Text}))
+        Assert.Equal({"Northwind", "Bob", "Adams", "bob@example.com"}, Read(shown))
 
         Run(Sub()
                 list.CityTextBox.Text = "Denver"
                 list.edtMenuItem.PerformClick()
             End Sub)
-        Assert.Equal("Denver", File.ReadAllLines(folder & "AdamsBob.txt")(5))
+        Assert.Equal({"Northwind", "Denver"}, File.ReadAllLines(folder & "AdamsBob.txt").Where(Function(line, i) i = 0 OrElse i = 5))
         Assert.Single(Names(list), "Bob Adams")
 
         Pick(list, "Bob Adams")
@@ -91,8 +93,11 @@ Public Class ContactsTests
         Assert.Equal({"", "", ""}, Read(Function() {list.FirstnameTextBox.Text, list.LastnameTextBox.Text, list.emailTextBox.Text}))
         Assert.Equal(-1, Read(Function() list.ListBox1.SelectedIndex))
         Pick(list, "Ann Lee")
+        Assert.True(Read(photoShown))
         Run(Sub() list.nwcntctButton.PerformClick())
         Assert.Equal("", Read(Function() list.FirstnameTextBox.Text))
+        Pick(list, "Ann Lee")
+        Assert.True(Read(photoShown))
 
         Assert.Equal({"Close contacts list?"}, Answers(Sub() list.CloseToolStripMenuItem.PerformClick(), "Yes"))
         Assert.Null(OpenForm(Of Contacts)())

@@ -41,12 +41,18 @@ Public Class FileTests
         Finish(started)
         Assert.Equal("zipped text", File.ReadAllText(folder & "plainzip.txt"))
 
+        Using archive As New ZipFile()
+            archive.AddEntry("first.txt", "first letter")
+            archive.AddEntry("last.txt", "last letter")
+            archive.Save(folder & "letters.zip")
+        End Using
         Type("")
         started = Begin(Sub() Main.UnzlodeMenuItem.PerformClick())
-        Answer("Open", folder & "plainzip.zip")
-        Answer("OK")
+        Answer("Open", folder & "letters.zip")
+        Assert.Equal("Unzip operation complete!", Answer("OK"))
         Finish(started)
-        Assert.Equal("zipped text", Message())
+        Assert.Equal({"first letter", "last letter"}, {File.ReadAllText(folder & "first.txt"), File.ReadAllText(folder & "last.txt")})
+        Assert.Equal("last letter", Message())
     End Sub
 
     <Fact>
@@ -71,7 +77,6 @@ Public Class FileTests
         Type("")
         Dim started As IAsyncResult = Begin(Sub() Main.unzpassMenuItem.PerformClick())
         Answer("OK", "abc")
-        Answer("OK", "abc")
         Answer("Open", folder & "locked.zip")
         Assert.Equal("Unzip operation complete!", Answer("OK"))
         Finish(started)
@@ -88,9 +93,8 @@ Public Class FileTests
         Type("")
         Dim started As IAsyncResult = Begin(Sub() Main.unzpassMenuItem.PerformClick())
         Answer("OK", "nope")
-        Answer("OK", "nope")
         Answer("Open", folder & "wrong.zip")
-        Assert.Contains("password", Answer("OK"), StringComparison.OrdinalIgnoreCase)
+        Assert.Equal("The password did not match.", Answer("OK"))
         Finish(started)
         Assert.Equal("", Message())
         Assert.Equal("Operation cancelled.", Answers(Sub() Main.unzpassMenuItem.PerformClick(), "Cancel", "OK")(1))
