@@ -62,15 +62,15 @@ Public Class Contacts
         Dim CreateFile As FileStream = File.Create(newcontctfile)
         CreateFile.Close()
 
-        ListBox2.Items.Add(newcontctfile.ToString)
-
         ListBox2.Refresh()
 
         Dim frstlstnme As String
         frstlstnme = FirstnameTextBox.Text.ToString & " " & LastnameTextBox.Text.ToString
 
+        ' A name already listed keeps its one entry in each list, so both stay parallel.
         If ListBox1.Items.Contains(frstlstnme.ToString) = False Then
 
+            ListBox2.Items.Add(newcontctfile.ToString)
             ListBox1.Items.Add(FirstnameTextBox.Text.ToString & " " & LastnameTextBox.Text.ToString)
 
         End If
@@ -330,7 +330,8 @@ Public Class Contacts
         Dim index As Integer = ListBox1.SelectedIndex
 
         ' The path comes from ListBox2's selection, which ListBox1_SelectedIndexChanged keeps at
-        ' the same index.
+        ' the same index. The file's last line, the email, leaves the main form's list too.
+        Form1.cntctsListBox.Items.Remove(File.ReadAllLines(ListBox2.SelectedItem.ToString).LastOrDefault)
         File.Delete(ListBox2.SelectedItem.ToString)
 
         ListBox1.Items.RemoveAt(index)
@@ -348,10 +349,17 @@ Public Class Contacts
             Exit Sub
         End If
 
+        ' Fields that adcontactButton_Click refuses leave the contact as it is; its click says why.
+        If FirstnameTextBox.Text = "" Or mddlenameTextBox.Text = "" Or LastnameTextBox.Text = "" Or emailTextBox.Text.Contains("@") = False Or emailTextBox.Text.Contains(".") = False Then
+            adcontactButton.PerformClick()
+            Exit Sub
+        End If
+
         Dim index As Integer = ListBox1.SelectedIndex
 
         ' Editing is a delete followed by a fresh add from the current field values. A changed
-        ' first or last name therefore gives a new file name.
+        ' first or last name therefore gives a new file name. The old email leaves the main form's list.
+        Form1.cntctsListBox.Items.Remove(File.ReadAllLines(ListBox2.SelectedItem.ToString).LastOrDefault)
         File.Delete(ListBox2.SelectedItem.ToString)
 
         ListBox1.Items.RemoveAt(index)
@@ -589,6 +597,8 @@ Public Class Contacts
                 MessageBox.Show(ex.Message)
                 Exit Sub
             End Try
+        Else
+            Exit Sub
         End If
 
         If wnvrsn.Text = "32".ToString Then

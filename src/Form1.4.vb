@@ -29,6 +29,7 @@ Partial Public Class Form1
             Do While passwordFromFile.EndOfStream = False
                 Me.ListBox1.Items.Add(passwordFromFile.ReadLine.ToString)
             Loop
+            passwordFromFile.Close()
 
         End If
 
@@ -42,6 +43,7 @@ Partial Public Class Form1
             Do While passwordFromFile.EndOfStream = False
                 Me.ListBox1.Items.Add(passwordFromFile.ReadLine.ToString)
             Loop
+            passwordFromFile.Close()
 
         End If
 
@@ -213,9 +215,9 @@ Partial Public Class Form1
         fntn = RichTextBox1.Font.FontFamily.Name.ToString
         If RichTextBox1.Font.FontFamily.Name.ToString <> "Microsoft Sans Serif".ToString And encryptdCheckBox.CheckState = CheckState.Checked Then MsgBox("Uncheck checkbox to send plain text first.")
 
+        Dim smtp As New SmtpClient
+        Dim objMessage As New MailMessage
         Try
-            Dim smtp As New SmtpClient
-            Dim objMessage As New MailMessage
             smtp.UseDefaultCredentials = False
             smtp.Credentials = New Net.NetworkCredential(Trim$(userTextBox.Text.ToString), Trim$(passwordTextBox.Text.ToString))
 
@@ -260,6 +262,10 @@ Partial Public Class Form1
         Catch ex As Exception
             MsgBox(ex.ToString)
             Exit Sub
+        Finally
+            'Release the attachment files and the connection
+            objMessage.Dispose()
+            smtp.Dispose()
         End Try
 
         Application.DoEvents()

@@ -16,6 +16,7 @@ Partial Public Class Form1
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             Dim FileStream = File.OpenText(OpenFileDialog1.FileName.ToString)
             RichTextBox1.LoadFile(OpenFileDialog1.FileName.ToString, RichTextBoxStreamType.PlainText)
+            FileStream.Close()
             Application.DoEvents()
             OpenFileDialog1.Dispose()
         End If
@@ -137,7 +138,8 @@ FileNotFound:
             MsgBox("Enter some text first!", MsgBoxStyle.Exclamation)
             Return
         End If
-        If RichTextBox1.Font.FontFamily.Name.ToString = "Microsoft Sans Serif".ToString Then
+        On Error GoTo notencrypted
+        If RichTextBox1.SelectionFont.FontFamily.Name.ToString = "Microsoft Sans Serif".ToString Then
             MsgBox("Text is readable!", MsgBoxStyle.Exclamation)
             Return
         End If
@@ -165,6 +167,10 @@ FileNotFound:
             RichTextBox1.SelectAll()
             RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
         End If
+        Return
+
+notencrypted:
+        MsgBox("Not encrypted text!", MsgBoxStyle.Exclamation)
     End Sub
     Private Sub ContactsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContactsToolStripMenuItem.Click
         Dim newViewbr As New Contacts()
@@ -295,6 +301,7 @@ FileNotFound:
         Return
 
 comperr:
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
         dynamicVoice = Nothing
     End Sub
@@ -309,6 +316,7 @@ comperr:
         If wnvrsn.Text.ToString = "64" Then myDIR = "/Program Files (x86)/Email Double Encrypter/Files/".ToString
         savefiledialog2.InitialDirectory = myDIR
         savefiledialog2.FileName = ""
+        savefiledialog2.CheckFileExists = True
         Dim dlgResult As DialogResult = savefiledialog2.ShowDialog
         If dlgResult = DialogResult.Cancel Then
             MsgBox("Operation cancelled.", MsgBoxStyle.Information)
@@ -324,8 +332,7 @@ comperr:
             Dim rightsie As String
             Dim leng As Integer = mylen - mypos
             leftside = Strings.Right(savefiledialog2.FileName.ToString, leng)
-            leng = leng - 4
-            rightsie = Strings.Left(leftside, leng)
+            rightsie = IO.Path.GetFileNameWithoutExtension(leftside)
             Dim filedir As String = Strings.Left(savefiledialog2.FileName, mypos)
             ChDir(filedir)
             Dim myzipname As String = Strings.Left(savefiledialog2.FileName.ToString, mylen - 3)
@@ -459,11 +466,10 @@ comperr:
             Dim rightsie As String
             Dim leng As Integer = mylen - mypos
             leftside = Strings.Right(savefiledialog1.FileName.ToString, leng).ToString
-            leng = leng - 4
-            rightsie = Strings.Left(leftside, leng)
+            rightsie = IO.Path.GetFileNameWithoutExtension(leftside)
             Dim mydir As String = Strings.Left(savefiledialog1.FileName, mypos)
             ChDir(mydir)
-            Dim myzipname As String = Strings.Left(savefiledialog1.FileName.ToString, mylen - 3)
+            Dim myzipname As String = mydir & rightsie & "."
             Dim prevdir As String = mydir
             myzipname = (myzipname & "zip")
             Using xzip As New Ionic.Zip.ZipFile()

@@ -35,15 +35,15 @@ Partial Public Class Form1
                 i = Len(fDialog.FileName.ToString())
                 path4 = i - pathset
                 r = Microsoft.VisualBasic.Right(fDialog.FileName.ToString(), path4).ToString()
-                path4 = path4 - 4
-                v = Microsoft.VisualBasic.Left(r, path4)
+                v = IO.Path.GetFileNameWithoutExtension(r)
                 Dim pathname As String = ""
                 pathname = Microsoft.VisualBasic.Left(fDialog.FileName, pathset)
                 ChDir(pathname)
                 Dim q As String = pathname
-                Dim sourcefile As String = Microsoft.VisualBasic.Left(fDialog.FileName.ToString, i - 3) + "zip"
+                Dim sourcefile As String = pathname & v & ".zip"
                 Using i0 As ZipFile = New ZipFile
                     i0.Password = savdpasswordTextBox.Text.ToString
+                    i0.Encryption = EncryptionAlgorithm.WinZipAes256
                     i0.AddFile(fDialog.FileName, "")
                     i0.Save(v.ToString & ".zip")
                     Me.hstryRichTextBox.Text = hstryRichTextBox.Text + " File = " + sourcefile.ToString + "  Password = " + savdpasswordTextBox.Text.ToString + " " + Date.Now.ToString + Chr(13)
@@ -99,6 +99,9 @@ Partial Public Class Form1
                     Err.Clear()
                     Return
                 End Try
+            Else
+                MsgBox("Operation cancelled.", MsgBoxStyle.Information)
+                Return
             End If
         End If
         Application.DoEvents()
@@ -327,6 +330,7 @@ Partial Public Class Form1
             ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline".ToString Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Underline)
             Else
+                RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, RichTextBox1.SelectionFont.Style Xor FontStyle.Bold)
                 Application.DoEvents()
             End If
         End If
@@ -357,6 +361,7 @@ Partial Public Class Form1
             ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline".ToString Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic Or FontStyle.Underline)
             Else
+                RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, RichTextBox1.SelectionFont.Style Xor FontStyle.Italic)
                 Application.DoEvents()
             End If
         End If
@@ -389,6 +394,7 @@ Partial Public Class Form1
             ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline".ToString Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
             Else
+                RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, RichTextBox1.SelectionFont.Style Xor FontStyle.Underline)
                 Application.DoEvents()
             End If
         End If

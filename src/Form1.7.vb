@@ -356,8 +356,8 @@ Partial Public Class Form1
 
                 End If
 
-                ' This runs whether or not the user answered Yes. It appends every date folder
-                ' without clearing the list first, so each call adds the whole set again.
+                ' This runs whether or not the user answered Yes. It lists every date folder afresh.
+                flderscntListBox.Items.Clear()
                 For Each flder As String In IO.Directory.GetDirectories("/Program Files/Email Double Encrypter/Delivery/")
                     flderscntListBox.Items.Add(flder.ToString)
 
@@ -518,9 +518,9 @@ Partial Public Class Form1
     ''' through the account set in the credential boxes.
     ''' </summary>
     Public Sub sendscheduledmail()
+        Dim snmt As New SmtpClient
+        Dim msg As New Net.Mail.MailMessage
         Try
-            Dim snmt As New SmtpClient
-            Dim msg As New Net.Mail.MailMessage
 
             snmt.UseDefaultCredentials = False
             ' The user name and password are trimmed so that stray spaces typed in the boxes are
@@ -571,6 +571,10 @@ Partial Public Class Form1
         Catch ex As Exception
             MsgBox(ex.ToString)
             Exit Sub
+        Finally
+            ' The attachment files and the connection are released whether or not the send went through.
+            msg.Dispose()
+            snmt.Dispose()
         End Try
 
         Application.DoEvents()

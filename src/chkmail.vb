@@ -83,8 +83,10 @@ Public Class chkmail
         Try
             m_sslStream.Write(l_buffer, 0, l_buffer.Length)
             lReader = New StreamReader(m_sslStream)
-            Do Until lReader.Peek = -1 'until whole response is read
-                TempHolder &= lReader.ReadLine() & vbCrLf
+            Dim line As String = ""
+            Do Until line Is Nothing OrElse line = "." OrElse TempHolder.StartsWith("-ERR") 'until the line "." that ends the message, or an error reply
+                line = lReader.ReadLine()
+                TempHolder &= line & vbCrLf
             Loop
             Me.TextBox1.Text = TempHolder 'show full message
 
@@ -149,6 +151,13 @@ Public Class chkmail
             StatResp = Login(m_sslStream, "STAT ") & vbCr & vbLf
 
             Me.ListBox1.Items.Add(StatResp)
+            ' A refused user name or password makes STAT fail too: the replies stay listed and the
+            ' form stays disconnected.
+            If Not StatResp.StartsWith("+OK") Then
+                POP3.Close()
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
             ' A reply like "+OK 3 1200" splits into "+OK", "3" and "1200", so item 1 is the
             ' message count. A reply with no space makes item 1 out of range.
             server_Stat = StatResp.Split(" ")
@@ -162,9 +171,9 @@ Public Class chkmail
     End Sub
 
     ''' <summary>
-    ''' A click on CloozeButton also runs CmdClose_Click, so both handlers run.
+    ''' Not tied to CloozeButton: CmdClose_Click alone closes, so the connection stays closed.
     ''' </summary>
-    Private Sub CloozeButton_Click(sender As System.Object, e As System.EventArgs) Handles CloozeButton.Click
+    Private Sub CloozeButton_Click(sender As System.Object, e As System.EventArgs)
         If POP3.Connected Then 'disconnect and connect again
             CloseServer()
             POP3 = New TcpClient(PopHost, Integer.Parse(TxtPort.Text))

@@ -51,6 +51,9 @@ Public Class ContactsTests
         Assert.Equal({"", "Bob", "-", "Adams", "", "Boston", "", "", "", "", "bob@example.com"}, File.ReadAllLines(folder & "AdamsBob.txt"))
         Assert.Contains("Bob Adams", Names(list))
         Assert.Contains("bob@example.com", Read(Function() Main.cntctsListBox.Items.Cast(Of String)().ToArray()))
+        ' Saving the same name again keeps the name and path lists the same length.
+        Run(Sub() list.adcontactButton.PerformClick())
+        Assert.Equal(Read(Function() list.ListBox1.Items.Count), Read(Function() list.ListBox2.Items.Count))
         Run(Sub() list.Close())
 
         ' The next start reads the saved contacts into the recipient box's suggestions.
@@ -82,6 +85,11 @@ Public Class ContactsTests
         Assert.Single(Names(list), "Bob Adams")
 
         Pick(list, "Bob Adams")
+        ' An edit that would be refused leaves the contact as it was.
+        Run(Sub() list.emailTextBox.Text = "")
+        Assert.Equal({"Email address is required."}, Answers(Sub() list.edtMenuItem.PerformClick(), "OK"))
+        Assert.True(File.Exists(folder & "AdamsBob.txt"))
+        Assert.Single(Names(list), "Bob Adams")
         Run(Sub() list.RemoveToolStripMenuItem.PerformClick())
         Assert.False(File.Exists(folder & "AdamsBob.txt"))
         Assert.True(File.Exists(folder & "LeeAnn.txt"))

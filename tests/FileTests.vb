@@ -33,6 +33,9 @@ Public Class FileTests
         Type("zipped text")
         Paid(Sub() Main.savzipMenuItem2.PerformClick(), {"Save", folder & "plainzip.txt"}, {"OK"})
         Assert.Equal({"plainzip.txt"}, Entries(folder & "plainzip.zip"))
+        ' A name without a three-letter extension names the zip by what stands before its dot.
+        Assert.EndsWith(folder & "a.zip", Paid(Sub() Main.savzipMenuItem2.PerformClick(), {"Save", folder & "a.c"}, {"OK"})(1))
+        Assert.Equal({"a.c"}, Entries(folder & "a.zip"))
 
         File.Delete(folder & "plainzip.txt")
         Dim started As IAsyncResult = Begin(Sub() Main.UnzpToolStripMenuItem.PerformClick())
@@ -60,6 +63,12 @@ Public Class FileTests
         File.WriteAllText(folder & "tozip.txt", "a file")
         Paid(Sub() Main.ZpToolStripMenuItem.PerformClick(), {"Save", folder & "tozip.txt"}, {"OK"})
         Assert.Equal({"tozip.txt"}, Entries(folder & "tozip.zip"))
+
+        ' The dialog refuses a file that isn't there; a name with no extension keeps its whole name.
+        File.WriteAllText(folder & "ab", "no extension")
+        Dim said As String() = Paid(Sub() Main.ZpToolStripMenuItem.PerformClick(), {"Save", folder & "missing.txt"}, {"OK"}, {"Save", folder & "ab"}, {"OK"})
+        Assert.Contains("does not exist", said(1))
+        Assert.Equal({"ab"}, Entries(folder & "ab.zip"))
     End Sub
 
     <Fact>
@@ -69,7 +78,9 @@ Public Class FileTests
         Assert.Contains("Remember to save password:abc", said(2))
         Assert.Contains("File = " & folder & "locked.zip  Password = abc", Read(Function() Main.hstryRichTextBox.Text))
         Assert.Contains("Password = abc", File.ReadAllText(Install & "File.log"))
+        Assert.Contains(folder & "b.zip", Paid(Sub() Main.savzippassMenuItem3.PerformClick(), {"OK", "abc"}, {"Save", folder & "b.c"}, {"OK"})(2))
         Using archive As ZipFile = ZipFile.Read(folder & "locked.zip")
+            Assert.Equal(EncryptionAlgorithm.WinZipAes256, archive("locked.txt").Encryption)
             Assert.Throws(Of BadPasswordException)(Sub() archive("locked.txt").Extract(New MemoryStream()))
         End Using
 

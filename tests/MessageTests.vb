@@ -21,6 +21,19 @@ Public Class MessageTests
         Assert.Equal("hello", Message())
         ' Message > Decrypt refuses text in the plain font.
         Assert.Equal({"Text is readable!"}, Answers(Sub() Main.decrpMenuItem.PerformClick(), "OK"))
+
+        ' Encrypted text keeps the symbol font on Windows; Mono's RichTextBox drops it when the text
+        ' is set, so the test sets it again. Message > Decrypt then decodes Safe.txt.
+        Dim symbols As Action = Sub()
+                                    Main.RichTextBox1.SelectAll()
+                                    Main.RichTextBox1.SelectionFont = New Font("Wingdings 2", 8.25)
+                                End Sub
+        Answers(Sub() Main.EncypMenuItem.PerformClick(), "OK", "OK")
+        Run(symbols)
+        Run(Sub() Main.decrpMenuItem.PerformClick())
+        Assert.Equal("hello", Message())
+        Run(symbols)
+        Assert.Equal({"Not encrypted text!"}, Answers(Sub() Main.decrpMenuItem.PerformClick(), "OK"))
     End Sub
 
     <Fact>
