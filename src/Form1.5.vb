@@ -263,6 +263,7 @@ notencrypted:
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message.ToString)
+                Exit Sub
             End Try
         End If
         Application.DoEvents()
@@ -377,6 +378,7 @@ comperr:
                 End Using
             Catch ex As Exception
                 MsgBox(ex.Message.ToString)
+                Exit Sub
             End Try
         End If
         Application.DoEvents()

@@ -109,6 +109,14 @@ Public Class FileTests
         Finish(started)
         Assert.Equal("", Message())
         Assert.Equal("Operation cancelled.", Answers(Sub() Main.unzpassMenuItem.PerformClick(), "Cancel", "OK")(1))
+
+        ' Unzip and Unzip + View of a locked zip say why they failed, and not that they completed.
+        For Each plain As ToolStripMenuItem In {Main.UnzpToolStripMenuItem, Main.UnzlodeMenuItem}
+            started = Begin(AddressOf plain.PerformClick)
+            Answer("Open", folder & "wrong.zip")
+            Assert.Contains("BadPassword", Answer("OK"))
+            Finish(started)
+        Next
     End Sub
 
     <Fact>
