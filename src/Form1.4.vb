@@ -264,7 +264,7 @@ Partial Public Class Form1
             Exit Sub
         Finally
             'Release the attachment files and the connection
-            objMessage.Dispose()
+            objMessage.Attachments.Dispose()
             smtp.Dispose()
         End Try
 

@@ -573,7 +573,7 @@ Partial Public Class Form1
             Exit Sub
         Finally
             ' The attachment files and the connection are released whether or not the send went through.
-            msg.Dispose()
+            msg.Attachments.Dispose()
             snmt.Dispose()
         End Try
 

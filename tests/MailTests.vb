@@ -2,9 +2,8 @@
 Public Class MailTests
     Private ReadOnly report As String = Install & "Files/report.txt"
 
-    ' Written once: a sent attachment stays open in the program until its message is collected.
     Public Sub New()
-        If Not File.Exists(report) Then File.WriteAllText(report, "attached report")
+        File.WriteAllText(report, "attached report")
     End Sub
 
     Private Shared Function Mailbox() As String()
