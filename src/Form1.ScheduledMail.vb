@@ -18,7 +18,7 @@ Partial Public Class Form1
     End Class
 
 
-    Private Sub HighlightButton_Click(ByVal e As Object, ByVal o As EventArgs) Handles planeLabel.Click
+    Private Sub planeLabel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles planeLabel.Click
 
         ' SelectionFont is Nothing when the selection mixes fonts, so nothing is changed then.
         If RichTextBox1.SelectionFont IsNot Nothing Then
@@ -61,10 +61,10 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub ShowHideToolBarToolStripMenuItem_Click(ByVal e As Object, ByVal o As EventArgs) Handles PawsToolStripMenuItem.Click
+    Private Sub PawsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PawsToolStripMenuItem.Click
     End Sub
 
-    Private Sub spch(ByVal e As Object, ByVal o As System.EventArgs)
+    Private Sub spch(ByVal sender As Object, ByVal e As System.EventArgs)
 
         MsgBox("click")
 
@@ -83,7 +83,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub HighlightButton_Click1(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox2.Click
         Dim d As New ColorDialog
 
         ' The background changes only when the dialog is confirmed, and the whole box is
@@ -93,18 +93,18 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ShowPasswordToolStripMenuItem_Click(ByVal e As Object, ByVal o As EventArgs) Handles shwpasswrdToolStripMenuItem.Click
+    Private Sub ShowPasswordToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles shwpasswrdToolStripMenuItem.Click
         ' The label is toggled together with the box so neither shows without the other.
         passwordTextBox.Visible = True
         psswrdLabel.Visible = True
     End Sub
 
-    Private Sub HidePasswordToolStripMenuItem_Click(ByVal e As Object, ByVal o As EventArgs) Handles HdPasswordToolStripMenuItem.Click
+    Private Sub HidePasswordToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles HdPasswordToolStripMenuItem.Click
         passwordTextBox.Visible = False
         psswrdLabel.Visible = False
     End Sub
 
-    Private Sub sndbythedatMenuItem2_Click(ByVal e As Object, ByVal o As EventArgs) Handles sndbythedatMenuItem2.Click
+    Private Sub sndbythedatMenuItem2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles sndbythedatMenuItem2.Click
 
         Dim countcrd As Integer = 0
         Dim whatcrd As Object
@@ -372,12 +372,12 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub MonthCalendar1_DateChanged(ByVal e As Object, ByVal o As DateRangeEventArgs) Handles MonthCalendar1.DateChanged
+    Private Sub MonthCalendar1_DateChanged(ByVal sender As Object, ByVal e As DateRangeEventArgs) Handles MonthCalendar1.DateChanged
         ' Start is the first day of the picked range. It is stored as a short date, which the
         ' scheduler later turns into a folder name.
-        msgssndateTextBox.Text = o.Start.ToShortDateString
+        msgssndateTextBox.Text = e.Start.ToShortDateString
     End Sub
-    Private Sub NewMessageButton_Click(ByVal e As Object, ByVal o As EventArgs) Handles nwmsgeButton.Click
+    Private Sub NewMessageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles nwmsgeButton.Click
         Dim msgbtxt As String = "Delete all message text with any attachments and" & vbCr & _
                           "delete the subject text and receipient text entered?".ToString
         Dim mdule As String = "New email message?"
@@ -418,7 +418,7 @@ Partial Public Class Form1
     ''' Runs on every SndTime change, including the 2 and 0 written by the timer, so SndTime must
     ''' always hold integer text.
     ''' </summary>
-    Private Sub Label6_TextChanged(ByVal e As Object, ByVal o As EventArgs) Handles SndTime.TextChanged
+    Private Sub SndTime_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SndTime.TextChanged
         Dim textm As String = SndTime.Text
         Dim textm2 As Integer = CType(textm, Integer)
 
@@ -492,10 +492,10 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Each tick moves SndTime one step through 0, 1, 2, then 2 is reset to 0 straight away. Every
-    ''' change fires Label6_TextChanged, which acts only on 1, so due messages are checked on every
+    ''' change fires SndTime_TextChanged, which acts only on 1, so due messages are checked on every
     ''' other tick.
     ''' </summary>
-    Private Sub sndTimer_Tick(ByVal e As Object, ByVal o As EventArgs) Handles sndTimer.Tick
+    Private Sub sndTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles sndTimer.Tick
 
         Dim textm As String = SndTime.Text
         Dim textm2 As Integer = CType(textm, Integer)
