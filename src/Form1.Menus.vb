@@ -281,7 +281,6 @@ notencrypted:
 
         On Error GoTo comperr
 
-        Dim myfnt As String = RichTextBox1.Font.FontFamily.Name.ToString
         If RichTextBox1.Font.FontFamily.Name.ToString <> "Microsoft Sans Serif".ToString Then
             MsgBox("Only plain text is readable!", MsgBoxStyle.Exclamation)
             Return

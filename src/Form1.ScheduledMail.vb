@@ -22,7 +22,6 @@ Partial Public Class Form1
 
         ' SelectionFont is Nothing when the selection mixes fonts, so nothing is changed then.
         If RichTextBox1.SelectionFont IsNot Nothing Then
-            Dim Cats As Font = RichTextBox1.SelectionFont
             ' The comparisons rely on FontStyle.ToString listing flags in the order Bold, Italic,
             ' Underline, Strikeout. The combinations "Underline, Strikeout", "Italic, Underline,
             ' Strikeout" and all four flags together fall to the Else branch and keep their style.
@@ -68,16 +67,16 @@ Partial Public Class Form1
 
         MsgBox("click")
 
-        Dim b As New SpeechLib.SpVoice
+        Dim dynamicVoice As New SpeechLib.SpVoice
 
-        Dim Cats As SpeechLib.SpObjectToken
+        Dim voiceToken As SpeechLib.SpObjectToken
 
         ' The voice whose description contains "Zira" is picked, and the last match wins. If none
         ' matches, the default voice stays.
-        For Each Cats In b.GetVoices
-            If Cats.GetDescription.ToString.Contains("Zira") Then
-                b.Voice = Cats
-                b.Pause()
+        For Each voiceToken In dynamicVoice.GetVoices
+            If voiceToken.GetDescription.ToString.Contains("Zira") Then
+                dynamicVoice.Voice = voiceToken
+                dynamicVoice.Pause()
             End If
         Next
 
