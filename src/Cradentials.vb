@@ -53,22 +53,22 @@ Public Class Cradentials
 
     Private Sub savButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles savButton.Click
         If usrTextBox.Text = "" Then
-            MsgBox("No user name entered!", 48)
+            MsgBox("No user name entered!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
         If psswrdTextBox.Text = "" And CheckBox1.CheckState = Windows.Forms.CheckState.Checked Then
-            MsgBox("No password entered!", 48)
+            MsgBox("No password entered!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
         If srvrhstTextBox.Text = "" Then
-            MsgBox("No server host name entered", 48)
+            MsgBox("No server host name entered", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
         If sndrTextBox.Text = "" Then
-            MsgBox("No sender email address entered", 48)
+            MsgBox("No sender email address entered", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
@@ -92,7 +92,7 @@ Public Class Cradentials
         sw.Close()
 
         saveusrname()
-        MsgBox("Settings saved!", 48)
+        MsgBox("Settings saved!", MsgBoxStyle.Exclamation)
         Close()
 
     End Sub

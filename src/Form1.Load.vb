@@ -204,7 +204,7 @@ Partial Public Class Form1
         If wnvrsn.Text = "64".ToString Then workEntry = "/Program Files (x86)/Email Double Encrypter/File.log"
         Dim readenc As New StreamReader(workEntry.ToString)
         While Not readenc.EndOfStream
-            hstryRichTextBox.Text = hstryRichTextBox.Text + readenc.ReadLine & Chr(13)
+            hstryRichTextBox.Text = hstryRichTextBox.Text + readenc.ReadLine & vbCr
         End While
         readenc.Close()
 

@@ -316,13 +316,13 @@ Partial Public Class Form1
             RichTextBox1.SaveFile(file.ToString, RichTextBoxStreamType.PlainText)
         Catch ex As Exception
             If (wnvrsn.Text = "32".ToString) Then
-                MsgBox("Permissions to allow access to:" & Chr(13) & "/Program Files/Email Double Encrypter/Files/" & Chr(13) & "has still not been enabled for logged on user.")
+                MsgBox("Permissions to allow access to:" & vbCr & "/Program Files/Email Double Encrypter/Files/" & vbCr & "has still not been enabled for logged on user.")
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
                 Err.Clear()
                 Exit Sub
             ElseIf (wnvrsn.Text = "64".ToString) Then
-                MsgBox("Permissions to allow access to:" & Chr(13) & "/Program Files (x86)/Email Double Encrypter/Files/" & Chr(13) & "has still not been enabled for logged on user.")
+                MsgBox("Permissions to allow access to:" & vbCr & "/Program Files (x86)/Email Double Encrypter/Files/" & vbCr & "has still not been enabled for logged on user.")
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
                 Err.Clear()

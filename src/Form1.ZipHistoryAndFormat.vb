@@ -46,7 +46,7 @@ Partial Public Class Form1
                     i0.Encryption = EncryptionAlgorithm.WinZipAes256
                     i0.AddFile(fDialog.FileName, "")
                     i0.Save(v.ToString & ".zip")
-                    Me.hstryRichTextBox.Text = hstryRichTextBox.Text + " File = " + sourcefile.ToString + "  Password = " + savdpasswordTextBox.Text.ToString + " " + Date.Now.ToString + Chr(13)
+                    Me.hstryRichTextBox.Text = hstryRichTextBox.Text + " File = " + sourcefile.ToString + "  Password = " + savdpasswordTextBox.Text.ToString + " " + Date.Now.ToString + vbCr
                     Dim writer As StreamWriter = New StreamWriter(("/Program Files/Email Double Encrypter/File.log"))
                     Dim line As String
                     For Each line In hstryRichTextBox.Lines
@@ -54,7 +54,7 @@ Partial Public Class Form1
                     Next line
                     writer.Close()
                 End Using
-                MsgBox("Current text saved and zipped with password:" + savdpasswordTextBox.Text + Chr(13) + sourcefile.ToString + Chr(13) + "Remember to save password:" + savdpasswordTextBox.Text + " for: " + v + ".zip")
+                MsgBox("Current text saved and zipped with password:" + savdpasswordTextBox.Text + vbCr + sourcefile.ToString + vbCr + "Remember to save password:" + savdpasswordTextBox.Text + " for: " + v + ".zip")
 
 
             End If
@@ -150,10 +150,10 @@ Partial Public Class Form1
     Private Sub CleerHistoryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CleerHistoryToolStripMenuItem.Click
         Dim Message, Title As String
         Dim MyValue As MsgBoxResult
-        Message = "Are you sure want to clear your" + Chr(13) + _
-            "record of saved passwords?" + Chr(13) + _
-            "This will make it impossible" + Chr(13) + _
-            "to access any zip files that" + Chr(13) + _
+        Message = "Are you sure want to clear your" + vbCr + _
+            "record of saved passwords?" + vbCr + _
+            "This will make it impossible" + vbCr + _
+            "to access any zip files that" + vbCr + _
             "require a password to access."
         Title = "Delete Password History?"
         Dim style As MsgBoxStyle
@@ -241,10 +241,10 @@ Partial Public Class Form1
     Private Sub ClrHistoryToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClrHistoryToolStripMenuItem.Click
         Dim Message, Title As String
         Dim MyValue As MsgBoxResult
-        Message = "Are you sure want to clear your" + Chr(13) + _
-            "record of saved passwords?" + Chr(13) + _
-            "This will make it impossible" + Chr(13) + _
-            "to access any zip files that" + Chr(13) + _
+        Message = "Are you sure want to clear your" + vbCr + _
+            "record of saved passwords?" + vbCr + _
+            "This will make it impossible" + vbCr + _
+            "to access any zip files that" + vbCr + _
             "require a password to access."
         Title = "Delete Password History?"
         Dim style As MsgBoxStyle
