@@ -50,7 +50,7 @@ Public Class Contacts
 
         ' wnvrsn holds "64" when wndwtest finds "x86" in the startup path. In that case all data
         ' lives under Program Files (x86).
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
 
             newcontctfile = "/Program Files (x86)/Email Double Encrypter/Contacts/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
 
@@ -80,7 +80,7 @@ Public Class Contacts
         Application.DoEvents()
 
         Dim srfile As String = "/Program Files/Email Double Encrypter/Contacts/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
 
             srfile = "/Program Files (x86)/Email Double Encrypter/Contacts/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".txt"
 
@@ -149,7 +149,7 @@ Public Class Contacts
         Srder.Close()
 
 
-        If wnvrsn.Text = "32".ToString Then
+        If wnvrsn.Text = "32" Then
 
             ' Extensions are tried in the order jpg, gif, png, bmp, and the first file that exists
             ' is shown. The photo must be named last name plus first name, as brwseButton_Click
@@ -179,7 +179,7 @@ Public Class Contacts
         End If
 
 
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
 
 
             If System.IO.File.Exists("/Program Files (x86)/Email Double Encrypter/Pictures/" & LastnameTextBox.Text.ToString & FirstnameTextBox.Text & ".jpg") = True Then
@@ -215,20 +215,20 @@ Public Class Contacts
 
         ' Any startup path containing "x86" counts as 64-bit; every other path gives "32".
         If workingdir.ToString.Contains("x86").ToString = True Then
-            wnvrsn.Text = "64".ToString
+            wnvrsn.Text = "64"
 
         Else
-            wnvrsn.Text = "32".ToString
+            wnvrsn.Text = "32"
         End If
     End Sub
     Private Sub Contacts_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         wndwtest()
         getbackcolors()
-        Dim contctfiles As String = "/Program Files/Email Double Encrypter/Contacts/".ToString
+        Dim contctfiles As String = "/Program Files/Email Double Encrypter/Contacts/"
 
-        If wnvrsn.Text = "64".ToString Then
-            contctfiles = "/Program Files (x86)/Email Double Encrypter/Contacts/".ToString
+        If wnvrsn.Text = "64" Then
+            contctfiles = "/Program Files (x86)/Email Double Encrypter/Contacts/"
 
         End If
         Dim ary As Array
@@ -397,13 +397,13 @@ Public Class Contacts
         ImageControl1.Filter = "Pictures|*.jpg;*.gif;*.png;*.bmp"
         ImageControl1.FileName = ""
         ImageControl1.InitialDirectory = "/Program Files/Email Double Encrypter/Pictures/"
-        If wnvrsn.Text.ToString = "64".ToString Then
+        If wnvrsn.Text.ToString = "64" Then
             ImageControl1.InitialDirectory = "/Program Files (x86)/Email Double Encrypter/Pictures/"
 
         End If
 
 
-        If wnvrsn.Text = "32".ToString Then
+        If wnvrsn.Text = "32" Then
 
 
             If ImageControl1.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -461,7 +461,7 @@ Public Class Contacts
         End If
 
 
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
 
 
             If ImageControl1.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -582,7 +582,7 @@ Public Class Contacts
                 Dim newsrce As String
                 newsrce = "/Program Files/Email Double Encrypter/Pictures/"
 
-                If wnvrsn.Text = "64".ToString Then
+                If wnvrsn.Text = "64" Then
                     newsrce = "/Program Files (x86)/Email Double Encrypter/Pictures/"
 
                 End If
@@ -601,13 +601,13 @@ Public Class Contacts
             Exit Sub
         End If
 
-        If wnvrsn.Text = "32".ToString Then
+        If wnvrsn.Text = "32" Then
 
             MsgBox("Photos imported to:" & vbCr & "/Program Files/Email Double Encrypter/Pictures/")
 
         End If
 
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
 
             MsgBox("Photos imported to:" & vbCr & "/Program Files (x86)/Email Double Encrypter/Pictures/")
 

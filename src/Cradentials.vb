@@ -84,7 +84,7 @@ Public Class Cradentials
         End If
 
         Dim pth As String = "/Program Files/Email Double Encrypter/crdntl.txt"
-        If wnvrsn.Text = "64".ToString Then pth = "/Program Files (x86)/Email Double Encrypter/crdntl.txt"
+        If wnvrsn.Text = "64" Then pth = "/Program Files (x86)/Email Double Encrypter/crdntl.txt"
 
         Dim sw As System.IO.StreamWriter
         sw = New System.IO.StreamWriter(pth)
@@ -137,6 +137,6 @@ Public Class Cradentials
     Sub wndwtest()
         Dim pdir As String
         pdir = Application.StartupPath.ToString
-        If pdir.ToString.Contains("x86").ToString = True Then wnvrsn.Text = "64".ToString Else wnvrsn.Text = "32".ToString
+        If pdir.ToString.Contains("x86").ToString = True Then wnvrsn.Text = "64" Else wnvrsn.Text = "32"
     End Sub
 End Class

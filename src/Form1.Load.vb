@@ -86,7 +86,7 @@ Partial Public Class Form1
         getemailserverhost()
         lodcotacts()
         Dim crdntldirectory As String = "/Program Files/Email Double Encrypter/crdntl.txt"
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
             crdntldirectory = "/Program Files (x86)/Email Double Encrypter/crdntl.txt"
         End If
 
@@ -96,12 +96,12 @@ Partial Public Class Form1
         End If
 
 
-        If wnvrsn.Text = "32".ToString Then
+        If wnvrsn.Text = "32" Then
             If File.Exists("/Program Files/Email Double Encrypter/File.log") Then
                 lodhistory()
             End If
         End If
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
             If File.Exists("/Program Files (x86)/Email Double Encrypter/File.log") Then
                 lodhistory()
             End If
@@ -112,7 +112,7 @@ Partial Public Class Form1
     Sub stprrmissions()
         On Error Resume Next
         Dim installationpath As String = "/Program Files/Email Double Encrypter"
-        If wnvrsn.Text.ToString = "64".ToString Then installationpath = "/Program Files (x86)/Email Double Encrypter"
+        If wnvrsn.Text.ToString = "64" Then installationpath = "/Program Files (x86)/Email Double Encrypter"
         Dim DI As DirectoryInfo = New DirectoryInfo(installationpath.ToString)
         Dim DS As New DirectorySecurity(installationpath, AccessControlSections.All)
         DS.AddAccessRule(New FileSystemAccessRule("Users", FileSystemRights.FullControl, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
@@ -122,10 +122,10 @@ Partial Public Class Form1
     Sub wndwtest()
         Dim strtplctn As String = Application.StartupPath.ToString()
         If strtplctn.ToString.Contains("x86").ToString Then
-            wnvrsn.Text = "64".ToString
+            wnvrsn.Text = "64"
 
         Else
-            wnvrsn.Text = "32".ToString
+            wnvrsn.Text = "32"
         End If
 
     End Sub
@@ -143,8 +143,8 @@ Partial Public Class Form1
         Dim filenames As System.Array
         Dim sntimearray As System.Array
 
-        Dim Deliveries As String = "/Program Files/Email Double Encrypter/Delivery".ToString
-        If wnvrsn.Text = "64".ToString Then Deliveries = "/Program Files (x86)/Email Double Encrypter/Delivery".ToString
+        Dim Deliveries As String = "/Program Files/Email Double Encrypter/Delivery"
+        If wnvrsn.Text = "64" Then Deliveries = "/Program Files (x86)/Email Double Encrypter/Delivery"
         'loads the date folders into msgstosenddate listbox
 
         directories = System.IO.Directory.GetDirectories(Deliveries.ToString)
@@ -201,7 +201,7 @@ Partial Public Class Form1
 
     Sub lodhistory()
         Dim workEntry As String = "/Program Files/Email Double Encrypter/File.log"
-        If wnvrsn.Text = "64".ToString Then workEntry = "/Program Files (x86)/Email Double Encrypter/File.log"
+        If wnvrsn.Text = "64" Then workEntry = "/Program Files (x86)/Email Double Encrypter/File.log"
         Dim readenc As New StreamReader(workEntry.ToString)
         While Not readenc.EndOfStream
             hstryRichTextBox.Text = hstryRichTextBox.Text + readenc.ReadLine & vbCr
@@ -219,7 +219,7 @@ Partial Public Class Form1
         Dim tempoline As Integer
         Dim nameline As String
         Dim recipient As String
-        If wnvrsn.Text = "32".ToString Then
+        If wnvrsn.Text = "32" Then
             contacts = System.IO.Directory.GetFiles("/Program Files/Email Double Encrypter/Contacts/")
 
             a = 0
@@ -260,7 +260,7 @@ Partial Public Class Form1
             RecipientTextBox.AutoCompleteCustomSource = autoComplete
         End If
 
-        If wnvrsn.Text.ToString = "64".ToString Then
+        If wnvrsn.Text.ToString = "64" Then
             contacts = System.IO.Directory.GetFiles("/Program Files (x86)/Email Double Encrypter/Contacts/")
 
             a = 0

@@ -11,7 +11,7 @@ Partial Public Class Form1
 
         OpenFileDialog1.Filter = "Text Files|*.txt"
         OpenFileDialog1.InitialDirectory = "/Program Files/Email Double Encrypter/Files"
-        If wnvrsn.Text.ToString() = "64".ToString Then OpenFileDialog1.InitialDirectory = ("/Program Files (x86)/Email Double Encrypter/Files")
+        If wnvrsn.Text.ToString() = "64" Then OpenFileDialog1.InitialDirectory = ("/Program Files (x86)/Email Double Encrypter/Files")
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             Dim FileStream = File.OpenText(OpenFileDialog1.FileName.ToString)
@@ -86,12 +86,12 @@ Partial Public Class Form1
     End Sub
 
     Public Sub remotelookup()
-        Dim url1 As String = "http://vendor.example/".ToString
+        Dim url1 As String = "http://vendor.example/"
         On Error GoTo FileNotFound
         Dim filetitle As String = localregval.Text
         Dim url As String = url1.ToString & filetitle.ToString
         Dim curFile As String = "/Program Files/Email Double Encrypter/" & filetitle.ToString
-        If wnvrsn.Text.ToString() = "64".ToString Then curFile = ("/Program Files (x86)/Email Double Encrypter/" & filetitle.ToString)
+        If wnvrsn.Text.ToString() = "64" Then curFile = ("/Program Files (x86)/Email Double Encrypter/" & filetitle.ToString)
         Dim req As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create(url)
         Dim response As System.Net.HttpWebResponse = req.GetResponse()
         Dim sChunks As System.IO.Stream = response.GetResponseStream
@@ -139,12 +139,12 @@ FileNotFound:
             Return
         End If
         On Error GoTo notencrypted
-        If RichTextBox1.SelectionFont.FontFamily.Name.ToString = "Microsoft Sans Serif".ToString Then
+        If RichTextBox1.SelectionFont.FontFamily.Name.ToString = "Microsoft Sans Serif" Then
             MsgBox("Text is readable!", MsgBoxStyle.Exclamation)
             Return
         End If
 
-        If wnvrsn.Text = "32".ToString Then
+        If wnvrsn.Text = "32" Then
             DecodeFile("/Program Files/Email Double Encrypter/Files/Safe.txt", "/Program Files/Email Double Encrypter/Files/Safe.txt")
 
             Application.DoEvents()
@@ -156,7 +156,7 @@ FileNotFound:
             RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
         End If
 
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
             DecodeFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", "/Program Files (x86)/Email Double Encrypter/Files/Safe.txt")
 
             Application.DoEvents()
@@ -281,7 +281,7 @@ notencrypted:
 
         On Error GoTo comperr
 
-        If RichTextBox1.Font.FontFamily.Name.ToString <> "Microsoft Sans Serif".ToString Then
+        If RichTextBox1.Font.FontFamily.Name.ToString <> "Microsoft Sans Serif" Then
             MsgBox("Only plain text is readable!", MsgBoxStyle.Exclamation)
             Return
         End If
@@ -312,8 +312,8 @@ comperr:
         End If
 
         Dim savefiledialog2 As New SaveFileDialog
-        Dim myDIR As String = "/Program Files/Email Double Encrypter/Files/".ToString
-        If wnvrsn.Text.ToString = "64" Then myDIR = "/Program Files (x86)/Email Double Encrypter/Files/".ToString
+        Dim myDIR As String = "/Program Files/Email Double Encrypter/Files/"
+        If wnvrsn.Text.ToString = "64" Then myDIR = "/Program Files (x86)/Email Double Encrypter/Files/"
         savefiledialog2.InitialDirectory = myDIR
         savefiledialog2.FileName = ""
         savefiledialog2.CheckFileExists = True

@@ -25,32 +25,32 @@ Partial Public Class Form1
             ' The comparisons rely on FontStyle.ToString listing flags in the order Bold, Italic,
             ' Underline, Strikeout. The combinations "Underline, Strikeout", "Italic, Underline,
             ' Strikeout" and all four flags together fall to the Else branch and keep their style.
-            If RichTextBox1.SelectionFont.Style.ToString = "Bold".ToString Then
+            If RichTextBox1.SelectionFont.Style.ToString = "Bold" Then
 
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Regular".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Regular" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
             Else
                 Application.DoEvents()
@@ -222,7 +222,7 @@ Partial Public Class Form1
             Else
 
                 msgbtxt = "Send current message with any attachments on" & vbCr & _
-                          "the date currently selected on the calender?".ToString
+                          "the date currently selected on the calender?"
                 prmptstl = MsgBoxStyle.YesNo
                 mdule = "Schedule email message delivery?"
                 mdulersp = MsgBox(msgbtxt, prmptstl, mdule)
@@ -265,15 +265,15 @@ Partial Public Class Form1
 
 
                     sndtimefile = snddirect + "/time.txt"
-                    sndfilerctxtname = snddirect + "/recipient" + ".txt".ToString
-                    subjfname = snddirect + "/subject" + ".txt".ToString
-                    bodytxtname = snddirect + "/body" + ".txt".ToString
+                    sndfilerctxtname = snddirect + "/recipient" + ".txt"
+                    subjfname = snddirect + "/subject" + ".txt"
+                    bodytxtname = snddirect + "/body" + ".txt"
 
-                    attcht1 = snddirect + "/attach1" + ".txt".ToString
-                    attcht2 = snddirect + "/attach2" + ".txt".ToString
-                    attcht3 = snddirect + "/attach3" + ".txt".ToString
-                    attcht4 = snddirect + "/attach4" + ".txt".ToString
-                    attcht5 = snddirect + "/attach5" + ".txt".ToString
+                    attcht1 = snddirect + "/attach1" + ".txt"
+                    attcht2 = snddirect + "/attach2" + ".txt"
+                    attcht3 = snddirect + "/attach3" + ".txt"
+                    attcht4 = snddirect + "/attach4" + ".txt"
+                    attcht5 = snddirect + "/attach5" + ".txt"
 
                     If Not IO.File.Exists(sndtimefile) Then
                         Dim fs As New IO.FileStream(sndtimefile, IO.FileMode.Create)
@@ -378,7 +378,7 @@ Partial Public Class Form1
     End Sub
     Private Sub NewMessageButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles nwmsgeButton.Click
         Dim msgbtxt As String = "Delete all message text with any attachments and" & vbCr & _
-                          "delete the subject text and receipient text entered?".ToString
+                          "delete the subject text and receipient text entered?"
         Dim mdule As String = "New email message?"
         Dim prmptstl As MsgBoxStyle = MsgBoxStyle.YesNo
         Dim mdulersp As MsgBoxResult
@@ -506,8 +506,8 @@ Partial Public Class Form1
         ' tick.
         SndTime.Text = scnttm
 
-        If SndTime.Text = "2".ToString Then
-            SndTime.Text = "0".ToString
+        If SndTime.Text = "2" Then
+            SndTime.Text = "0"
         End If
 
     End Sub

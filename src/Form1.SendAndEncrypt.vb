@@ -19,7 +19,7 @@ Partial Public Class Form1
     Sub lodlst()
 
 
-        If wnvrsn.Text.ToString = "32".ToString Then
+        If wnvrsn.Text.ToString = "32" Then
             If IO.File.Exists("/Program Files/Email Double Encrypter/ips.txt") Then
                 IO.File.Delete("/Program Files/Email Double Encrypter/ips.txt")
             End If
@@ -33,7 +33,7 @@ Partial Public Class Form1
 
         End If
 
-        If wnvrsn.Text.ToString = "64".ToString Then
+        If wnvrsn.Text.ToString = "64" Then
             If IO.File.Exists("/Program Files (x86)/Email Double Encrypter/ips.txt") Then
                 IO.File.Delete("/Program Files (x86)/Email Double Encrypter/ips.txt")
             End If
@@ -69,7 +69,7 @@ Partial Public Class Form1
     Sub getemailpassword()
 
         Dim password As String = "/Program Files/Email Double Encrypter/crdntl.txt"
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
             password = "/Program Files (x86)/Email Double Encrypter/crdntl.txt"
         End If
 
@@ -131,7 +131,7 @@ Partial Public Class Form1
     Private Sub sendButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles sendButton.Click
 
         'If not paid account then send plain text messages only
-        If RichTextBox1.Font.FontFamily.Name.ToString <> "Microsoft Sans Serif".ToString And paidbox.CheckState = CheckState.Unchecked Then
+        If RichTextBox1.Font.FontFamily.Name.ToString <> "Microsoft Sans Serif" And paidbox.CheckState = CheckState.Unchecked Then
             MsgBox("Only plain text can be sent in demo mode.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -213,7 +213,7 @@ Partial Public Class Form1
         End If
 
         fntn = RichTextBox1.Font.FontFamily.Name.ToString
-        If RichTextBox1.Font.FontFamily.Name.ToString <> "Microsoft Sans Serif".ToString And encryptdCheckBox.CheckState = CheckState.Checked Then MsgBox("Uncheck checkbox to send plain text first.")
+        If RichTextBox1.Font.FontFamily.Name.ToString <> "Microsoft Sans Serif" And encryptdCheckBox.CheckState = CheckState.Checked Then MsgBox("Uncheck checkbox to send plain text first.")
 
         Dim smtp As New SmtpClient
         Dim objMessage As New MailMessage
@@ -310,18 +310,18 @@ Partial Public Class Form1
         'Save to text file
         Try
             Dim file As String = "/Program Files/Email Double Encrypter/Files/Safe.txt"
-            If (wnvrsn.Text = "64".ToString) Then
+            If (wnvrsn.Text = "64") Then
                 file = "/Program Files (x86)/Email Double Encrypter/Files/Safe.txt"
             End If
             RichTextBox1.SaveFile(file.ToString, RichTextBoxStreamType.PlainText)
         Catch ex As Exception
-            If (wnvrsn.Text = "32".ToString) Then
+            If (wnvrsn.Text = "32") Then
                 MsgBox("Permissions to allow access to:" & vbCr & "/Program Files/Email Double Encrypter/Files/" & vbCr & "has still not been enabled for logged on user.")
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
                 Err.Clear()
                 Exit Sub
-            ElseIf (wnvrsn.Text = "64".ToString) Then
+            ElseIf (wnvrsn.Text = "64") Then
                 MsgBox("Permissions to allow access to:" & vbCr & "/Program Files (x86)/Email Double Encrypter/Files/" & vbCr & "has still not been enabled for logged on user.")
                 RichTextBox1.SelectAll()
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
@@ -332,13 +332,13 @@ Partial Public Class Form1
 
 
         'Second encryption and save to file
-        If wnvrsn.Text = "32".ToString Then
+        If wnvrsn.Text = "32" Then
             EncodeFile("/Program Files/Email Double Encrypter/Files/Safe.txt", "/Program Files/Email Double Encrypter/Files/Safe.txt")
             MsgBox("Second encryption completed!", MsgBoxStyle.Exclamation)
             Application.DoEvents()
         End If
 
-        If wnvrsn.Text = "64".ToString Then
+        If wnvrsn.Text = "64" Then
             EncodeFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", "/Program Files (x86)/Email Double Encrypter/Files/Safe.txt")
             MsgBox("Second encryption completed!", MsgBoxStyle.Exclamation)
             Application.DoEvents()
@@ -411,7 +411,7 @@ Partial Public Class Form1
 
         Try
             'Decrypt file and revert back to encrypted text
-            If wnvrsn.Text = "32".ToString Then
+            If wnvrsn.Text = "32" Then
                 DecodeFile("/Program Files/Email Double Encrypter/Files/Safe.txt", "/Program Files/Email Double Encrypter/Files/Safe.txt")
                 Application.DoEvents()
 
@@ -422,7 +422,7 @@ Partial Public Class Form1
                 RichTextBox1.SelectionFont = New Font("Microsoft Sans Serif", 8.25)
             End If
             'Decrypt file and revert back to encrypted text
-            If wnvrsn.Text = "64".ToString Then
+            If wnvrsn.Text = "64" Then
                 DecodeFile("/Program Files (x86)/Email Double Encrypter/Files/Safe.txt", "/Program Files (x86)/Email Double Encrypter/Files/Safe.txt")
                 Application.DoEvents()
 
@@ -485,7 +485,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         OpenFileDialog1.InitialDirectory = "/Program Files/Email Double Encrypter/Files"
-        If (wnvrsn.Text = "64".ToString) Then OpenFileDialog1.InitialDirectory = "/Program Files (x86)/Email Double Encrypter/Files"
+        If (wnvrsn.Text = "64") Then OpenFileDialog1.InitialDirectory = "/Program Files (x86)/Email Double Encrypter/Files"
         OpenFileDialog1.FileName = ""
 
         'Check for at most five attachments allowed.

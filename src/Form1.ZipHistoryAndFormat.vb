@@ -303,31 +303,31 @@ Partial Public Class Form1
     Private Sub BoldLabel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BoldLabel.Click
         If RichTextBox1.SelectionFont IsNot Nothing Then
             Dim currentFont As System.Drawing.Font = RichTextBox1.SelectionFont
-            If RichTextBox1.SelectionFont.Style.ToString = "Bold".ToString Then
+            If RichTextBox1.SelectionFont.Style.ToString = "Bold" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic Or FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Underline Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Italic)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Italic Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Regular".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Regular" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Underline)
             Else
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, RichTextBox1.SelectionFont.Style Xor FontStyle.Bold)
@@ -338,27 +338,27 @@ Partial Public Class Form1
     Private Sub ItlicLabel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItlicLabel.Click
         If RichTextBox1.SelectionFont IsNot Nothing Then
             Dim currentFont As System.Drawing.Font = RichTextBox1.SelectionFont
-            If RichTextBox1.SelectionFont.Style.ToString = "Bold".ToString Then
+            If RichTextBox1.SelectionFont.Style.ToString = "Bold" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Italic)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Regular".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Regular" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic Or FontStyle.Underline)
             Else
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, RichTextBox1.SelectionFont.Style Xor FontStyle.Italic)
@@ -369,29 +369,29 @@ Partial Public Class Form1
     Private Sub UdrlineLabel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UdrlineLabel.Click
         If RichTextBox1.SelectionFont IsNot Nothing Then
             Dim currentFont As System.Drawing.Font = RichTextBox1.SelectionFont
-            If RichTextBox1.SelectionFont.Style.ToString = "Bold".ToString Then
+            If RichTextBox1.SelectionFont.Style.ToString = "Bold" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Underline Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Italic, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold Or FontStyle.Italic)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Bold, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Bold)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic Or FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic Or FontStyle.Underline Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Italic, Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Italic)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Regular".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Regular" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Underline)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Strikeout".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Strikeout" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Underline Or FontStyle.Strikeout)
-            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline".ToString Then
+            ElseIf RichTextBox1.SelectionFont.Style.ToString = "Underline" Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, FontStyle.Regular)
             Else
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont, RichTextBox1.SelectionFont.Style Xor FontStyle.Underline)
