@@ -449,7 +449,7 @@ Partial Public Class Form1
         RichTextBox1.Text = Clipboard.GetText(TextDataFormat.Text)
     End Sub
 
-    Private Sub deselectButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles daleteMenu.Click
+    Private Sub daleteMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles daleteMenu.Click
         RichTextBox1.Text = ""
 
     End Sub
